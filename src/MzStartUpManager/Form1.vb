@@ -1,0 +1,800 @@
+Imports System.IO
+Imports Microsoft.Win32
+Namespace MzStartUpManager
+''' <summary>
+''' Main window. Each ListView row keeps a fixed column layout that Enable_, Disable_, Delete_,
+''' allagi and the run/open actions read back: 0 display name, 1 containing folder, 2 resolved file
+''' path, 3 source tag ("Directory", "User", "Machine", "User1", "Machine1"), 4 the raw command line
+''' or the file's own path.
+''' </summary>
+Public Class Form1
+
+    ''' <summary>
+    ''' Root of the system drive with its trailing backslash; every startup-folder path is built on
+    ''' it.
+    ''' </summary>
+    Private sysdir As String
+    ''' <summary>
+    ''' Account name without the domain part, used for the per-user startup folder.
+    ''' </summary>
+    Private username As String
+
+    ''' <summary>
+    ''' False while RefreshEntries rebuilds the list, so setting Checked on new rows does not reach
+    ''' Enable_ or Disable_ through the ItemChecked handlers.
+    ''' </summary>
+    Dim Change1 As Boolean = False
+    Dim Icons As New ExtractIcons
+    Private Declare Function ExtractIcon Lib "shell32.dll" Alias "ExtractIconA" _
+        (ByVal hInst As IntPtr, _
+        ByVal lpszExeFileName As String, _
+        ByVal nIconIndex As Integer) _
+        As IntPtr
+
+    'fernei to onoma tou aproparktou arxeiou 
+    Private Function Tropopoiisi(ByVal onomaarxeiou) As String
+        ' Steps run in order and each failure is ignored, so a step that throws leaves the name as
+        ' the previous step made it. Example: "\"C:\Tools\app.exe\" /min" becomes
+        ' "C:\Tools\app.exe".
+        Dim name As String = onomaarxeiou
+        Dim arxi As Boolean = name.StartsWith(Chr(34))
+        Try
+            If arxi = True Then
+                ' The last quote closes the quoted path; everything after it, arguments included,
+                ' is dropped.
+                Dim tel As Integer = name.LastIndexOf("""")
+
+                name = name.Remove(tel)
+                name = name.Trim(Chr(34))
+
+            End If
+        Catch
+
+        End Try
+        Try
+            ' An unquoted command is cut before its first "/", so switches such as "/s" are
+            ' dropped.
+            Dim change As Integer = name.IndexOf("/")
+
+            If change <> -1 Then
+                name = name.Remove(change)
+            End If
+        Catch
+
+        End Try
+
+        Try
+            arxi = name.Contains("-")
+
+            If arxi = True Then
+
+
+                Dim dot As Integer = name.LastIndexOf(".")
+                Dim except As Integer = name.LastIndexOf("-")
+                ' Cuts at the first hyphen, but only when the last hyphen lies after the last dot,
+                ' e.g. "C:\app.exe -q" is cut before "-q".
+                If dot <> -1 And except > dot Then name = name.Remove(name.IndexOf("-"))
+
+            End If
+        Catch
+
+        End Try
+        Try
+            ' Contains and Replace match case exactly, so these variables are expanded only in the
+            ' spelling written here.
+            arxi = name.Contains("%ProgramFiles%")
+
+            If arxi = True Then
+
+                name = name.Replace("%ProgramFiles%", sysdir + "Program Files")
+
+            End If
+        Catch
+
+        End Try
+        Try
+            name = name.Trim(Chr(34))
+        Catch
+
+        End Try
+
+        Try
+            arxi = name.Contains("%systemroot%")
+
+            If arxi = True Then
+
+                name = name.Replace("%systemroot%", Environment.SystemDirectory)
+
+            End If
+        Catch
+
+        End Try
+        Try
+            name = name.Trim(Chr(34))
+        Catch
+
+        End Try
+        Return name
+    End Function
+    ''' <summary>
+    ''' Turns a name into a full path. A bare name is resolved against the current directory first;
+    ''' if the same name exists under the Windows folder or its system32 folder, that path wins, the
+    ''' Windows folder before system32. Returns "" when GetFileInfo rejects the name and neither
+    ''' folder has it.
+    ''' </summary>
+    Private Function FullOnoma(ByVal str3) As String
+        Try
+
+            Dim dot As IO.FileInfo = My.Computer.FileSystem.GetFileInfo(str3)
+            Dim dot2 As String = dot.FullName
+
+            FullOnoma = dot2
+        Catch
+            FullOnoma = ""
+        End Try
+
+        Try
+
+            Dim domainame As Boolean = 0
+            domainame = My.Computer.FileSystem.FileExists(sysdir + "Windows\" & str3)
+            Dim system32 As Boolean = 0
+            system32 = My.Computer.FileSystem.FileExists(sysdir + "Windows\system32\" & str3)
+            If domainame = True Then
+
+                Return sysdir + "Windows\" & str3
+
+            End If
+            If system32 = True Then
+
+                Return sysdir + "Windows\system32\" & str3
+
+            End If
+
+
+        Catch
+            Return ""
+        End Try
+    End Function
+    ''' <summary>
+    ''' Returns the ImageList1 index for the file's icon; if extraction throws, icon 2 of
+    ''' shell32.dll is used instead.
+    ''' </summary>
+    Private Function ExIcon(ByVal FullOnoma) As Integer
+        Try
+            Return Icons.Extract(ImageList1, FullOnoma)
+
+        Catch
+            Return Icons.Extract_DLL(ImageList1, 2, "shell32.dll")
+        End Try
+    End Function
+    ''' <summary>
+    ''' Adds one row per file in the folder; only the string "Enabled" makes the row checked. A
+    ''' missing folder adds nothing, and a file that cannot be resolved is skipped without affecting
+    ''' the others.
+    ''' </summary>
+    Private Sub GetEntriesDir(ByVal Onoma, ByVal Enabled) 'Onoma einai to the path tou fakelou
+
+        Try
+            For Each Path As String In My.Computer.FileSystem.GetFiles(Onoma)
+                Try
+                    Dim str4 As String = Path
+                    str4 = Tropopoiisi(str4)
+                    str4 = FullOnoma(str4)
+                    ' The icon index is only valid while ImageList1 is not cleared on its own;
+                    ' RefreshEntries clears it together with the rows.
+                    Dim lvi As ListViewItem = Listview1.Items.Add((My.Computer.FileSystem.GetFileInfo(str4).Name), ExIcon(str4))
+
+                    lvi.SubItems.Add(My.Computer.FileSystem.GetFileInfo(str4).Directory.FullName)
+                    lvi.SubItems.Add(str4)
+                    lvi.SubItems.Add("Directory")
+                    ' Column 4 keeps the file's own path in the folder, which Delete_ removes.
+                    lvi.SubItems.Add(Path)
+                    If Enabled = "Enabled" Then
+                        lvi.Checked = True
+                    Else
+                        lvi.Checked = False
+                    End If
+                Catch
+                End Try
+            Next
+
+        Catch
+
+        End Try
+    End Sub
+    ''' <summary>
+    ''' Onoma is the subkey relative to the hive picked by RegRoot; RegKey is the same key as a full
+    ''' path for Registry.GetValue. "User" and "User1" read HKEY_CURRENT_USER, anything else
+    ''' HKEY_LOCAL_MACHINE. A missing key makes OpenSubKey return Nothing, so the loop throws and
+    ''' the source adds no rows.
+    ''' </summary>
+    Private Sub GetEntriesReg(ByVal Onoma, ByVal RegRoot, ByVal RegKey, ByVal Enabled) '
+
+        If RegRoot = "User" Or RegRoot = "User1" Then
+            Try
+                For Each Registry As String In My.Computer.Registry.CurrentUser.OpenSubKey(Onoma).GetValueNames()
+                    Try
+
+                        Dim str1 As String = Tropopoiisi(My.Computer.Registry.GetValue(RegKey, Registry, ""))
+                        str1 = FullOnoma(str1)
+                        ' The row name is the registry value name, which Enable_, Disable_ and
+                        ' Delete_ use as the value to write or delete.
+                        Dim lvi As ListViewItem = Listview1.Items.Add(Registry, ExIcon(str1))
+                        lvi.SubItems.Add(My.Computer.FileSystem.GetFileInfo(str1).Directory.FullName)
+                        lvi.SubItems.Add(str1)
+                        lvi.SubItems.Add(RegRoot)
+                        ' The unmodified command line, copied back verbatim when the entry moves
+                        ' between the live key and its "-" key.
+                        lvi.SubItems.Add(My.Computer.Registry.GetValue(RegKey, Registry, ""))
+                        If Enabled = "Enabled" Then
+                            lvi.Checked = True
+                        Else
+                            lvi.Checked = False
+                        End If
+
+                    Catch
+                    End Try
+
+                Next
+
+            Catch
+            End Try
+
+        Else
+            Try
+                For Each Registry As String In My.Computer.Registry.LocalMachine.OpenSubKey(Onoma).GetValueNames()
+
+                    Try
+                        Dim str1 As String = Tropopoiisi(My.Computer.Registry.GetValue(RegKey, Registry, ""))
+                        str1 = FullOnoma(str1)
+                        Dim lvi As ListViewItem = Listview1.Items.Add(Registry, ExIcon(str1))
+                        lvi.SubItems.Add(My.Computer.FileSystem.GetFileInfo(str1).Directory.FullName)
+                        lvi.SubItems.Add(str1)
+                        lvi.SubItems.Add(RegRoot)
+                        lvi.SubItems.Add(My.Computer.Registry.GetValue(RegKey, Registry, ""))
+                        If Enabled = "Enabled" Then
+                            lvi.Checked = True
+                        Else
+                            lvi.Checked = False
+                        End If
+
+
+                    Catch
+                    End Try
+
+                Next
+            Catch
+            End Try
+        End If
+    End Sub
+    Private Sub KryptonLinkLabel2_Refresh() Handles KryptonLinkLabel2.LinkClicked
+        RefreshEntries()
+    End Sub
+    ''' <summary>
+    ''' KeyUp runs after the selection has moved, so the details follow the newly selected row.
+    ''' </summary>
+    Private Sub up_() Handles Listview1.KeyUp
+
+
+        allagi(0)
+    End Sub
+    Private Sub Down_() Handles Listview1.KeyDown
+
+
+        allagi(0)
+    End Sub
+    Private Sub Panelara_SelectedIndexChanged() Handles Listview1.Click
+
+        allagi(0)
+
+
+    End Sub
+    ''' <summary>
+    ''' The chosen path goes to Form2's text box before Form2 is shown.
+    ''' </summary>
+    Private Sub OpenFileDialog1_FileOk() Handles OpenFileDialog1.FileOk
+        Dim str1 As String = OpenFileDialog1.FileName
+        Form2.TextBox1.Text = str1
+
+        Form2.Show()
+    End Sub
+    Private Sub EnableButton() Handles KryptonLinkLabel3.Click
+        Try
+            Enable_(Listview1.SelectedItems(0).Index)
+
+        Catch
+        End Try
+    End Sub
+    Private Sub DisableButton() Handles KryptonLinkLabel4.Click
+        Try
+            Disable_(Listview1.SelectedItems(0).Index)
+
+        Catch
+        End Try
+    End Sub
+    Private Sub Delete_Item() Handles KryptonLinkLabel5.Click
+        If MessageBox.Show("Are you sure you want to delete this entrie?", "Gartalin StartUp Manager", MessageBoxButtons.OKCancel, MessageBoxIcon.Information) = DialogResult.OK Then
+
+            Try
+                Delete_(Listview1.SelectedItems(0).Index)
+
+            Catch
+            End Try
+
+
+        End If
+    End Sub
+    Private Sub RunFile_Click() Handles KryptonLinkLabel6.Click
+        Try
+
+
+            ' Quoting keeps a path with spaces as one program name; only the resolved path runs,
+            ' without the entry's arguments.
+            Shell("""" + Listview1.SelectedItems(0).SubItems(2).Text + """", AppWinStyle.NormalFocus)
+
+        Catch
+        End Try
+    End Sub
+    Private Sub OpenFile_Click() Handles KryptonLinkLabel8.Click
+        OpenFileDialog1.Title = "Select file..."
+        OpenFileDialog1.Multiselect = False
+
+        OpenFileDialog1.FileName = "Gartalin StartUp Manager.exe"
+        OpenFileDialog1.Filter = "All files (*.*)|*.*"
+        OpenFileDialog1.ShowDialog()
+    End Sub
+    Private Sub OpenFolder_Click() Handles KryptonLinkLabel7.Click
+        Try
+
+
+            Shell("explorer """ + Listview1.SelectedItems(0).SubItems(1).Text + """", AppWinStyle.NormalFocus)
+
+        Catch
+        End Try
+    End Sub
+    Private Sub KryptonLinkLabel9_GoogleIt() Handles KryptonLinkLabel9.LinkClicked
+
+        Try
+            ' EscapeDataString keeps spaces, "&" and "#" in the entry name from breaking the query
+            ' string.
+            System.Diagnostics.Process.Start("http://www.google.com/search?hl=en&q=" + Uri.EscapeDataString(Listview1.SelectedItems(0).Text) + "&btnG=Google+Search")
+        Catch
+        End Try
+    End Sub
+    Private Sub ToolStripMenuItem6_Googleit() Handles ToolStripMenuItem6.Click
+        Try
+            System.Diagnostics.Process.Start("http://www.google.com/search?hl=en&q=" + Uri.EscapeDataString(Listview1.SelectedItems(0).Text) + "&btnG=Google+Search")
+        Catch
+        End Try
+    End Sub
+    Private Sub ToolStripMenuItem1_Refresh() Handles ToolStripMenuItem1.Click
+
+        RefreshEntries()
+    End Sub
+    Private Sub ToolStripMenuItem5_Run() Handles ToolStripMenuItem5.Click
+
+        RunFile_Click()
+
+    End Sub
+    Private Sub ToolStripMenuItem3_OpenFolder() Handles ToolStripMenuItem3.Click
+        OpenFolder_Click()
+    End Sub
+    ''' <summary>
+    ''' KryptonLinkLabel4 is enabled by allagi only for a checked row, so the menu offers the
+    ''' opposite of the selected row's state.
+    ''' </summary>
+    Private Sub ContextMenuStrip1_Opening() Handles ContextMenuStrip1.Opening
+        If KryptonLinkLabel4.Enabled = False Then
+
+            ToolStripMenuItem2.Image = My.Resources.Spell_Checking
+
+            ToolStripMenuItem2.Text = "Enable"
+
+
+        Else
+            ToolStripMenuItem2.Image = My.Resources.Remove_Item
+            ToolStripMenuItem2.Text = "Disable"
+        End If
+    End Sub
+    Private Sub ContextMenuStrip_Enable() Handles ToolStripMenuItem2.Click
+
+        If ToolStripMenuItem2.Text = "Enable" Then
+            Enable_(Listview1.SelectedItems(0).Index)
+        Else
+            Disable_(Listview1.SelectedItems(0).Index)
+
+        End If
+    End Sub
+    ''' <summary>
+    ''' Unlike Delete_Item, this asks for no confirmation.
+    ''' </summary>
+    Private Sub DeleteMenustrip() Handles ToolStripMenuItem4.Click
+        Delete_(Listview1.SelectedItems(0).Index)
+    End Sub
+
+    Private Sub Form1_Load() Handles MyBase.Load
+        Dim isitrunning As Integer = 0
+        ' This process counts itself, so a second process with the same name closes this form.
+        For Each p As Process In Process.GetProcesses
+
+            If p.ProcessName = "MzStartUpManager" Then
+                If isitrunning + 1 > 1 Then Me.Close()
+                isitrunning = isitrunning + 1
+
+            End If
+        Next p
+
+        ' e.g. "C:\Windows\system32" becomes "C:\".
+        sysdir = Environment.SystemDirectory.Remove(3)
+        username = My.User.Name
+        Try
+            Dim letknow As Integer = username.IndexOf("\")
+            username = username.Remove(0, letknow + 1)
+        Catch
+        End Try
+        ' Action links stay off until a row is selected and allagi sets them.
+        KryptonLinkLabel3.Enabled = False
+        KryptonLinkLabel4.Enabled = False
+        KryptonLinkLabel5.Enabled = False
+        KryptonLinkLabel6.Enabled = False
+        KryptonLinkLabel7.Enabled = False
+        KryptonLinkLabel9.Enabled = False
+
+
+        RefreshEntries()
+    End Sub
+    ''' <summary>
+    ''' Rebuilds every row from scratch. The ListView sorts ascending, so load order does not decide
+    ''' row order. Disabled startup-folder files live in Entries1 (All Users) and Entries2 (current
+    ''' user) under the current directory, so a different working directory finds a different set.
+    ''' </summary>
+    Private Sub RefreshEntries()
+
+        Change1 = False
+        Me.Listview1.Items.Clear()
+        KryptonListBox1.Items.Clear()
+        ImageList1.Images.Clear()
+        PictureBox1.Image = Nothing
+
+
+        GetEntriesDir(sysdir + "Documents and Settings\All Users\Start Menu\Programs\Startup", "Enabled")
+        GetEntriesDir(sysdir + "Documents and Settings\" + username + "\Start Menu\Programs\Startup", "Enabled")
+        GetEntriesDir(My.Computer.FileSystem.CurrentDirectory + "\Entries1", "Disabled")
+        GetEntriesDir(My.Computer.FileSystem.CurrentDirectory + "\Entries2", "Disabled")
+
+        GetEntriesReg("Software\Microsoft\Windows\CurrentVersion\Run", "User", "HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", "Enabled")
+        GetEntriesReg("Software\Microsoft\Windows\CurrentVersion\Run", "Machine", "HKEY_LOCAL_MACHINE\Software\Microsoft\Windows\CurrentVersion\Run", "Enabled")
+        ' Disabled registry entries sit in sibling keys whose names end in "-"; Enable_ and
+        ' Disable_ move values between each pair.
+        GetEntriesReg("Software\Microsoft\Windows\CurrentVersion\Run-", "User", "HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run-", "Disabled")
+        GetEntriesReg("Software\Microsoft\Windows\CurrentVersion\Run-", "Machine", "HKEY_LOCAL_MACHINE\Software\Microsoft\Windows\CurrentVersion\Run-", "Disabled")
+        ' RunOnce rows carry "User1"/"Machine1" so Enable_, Disable_ and Delete_ can tell them
+        ' from Run rows.
+        GetEntriesReg("Software\Microsoft\Windows\CurrentVersion\RunOnce", "User1", "HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\RunOnce", "Enabled")
+        GetEntriesReg("Software\Microsoft\Windows\CurrentVersion\RunOnce", "Machine1", "HKEY_LOCAL_MACHINE\Software\Microsoft\Windows\CurrentVersion\RunOnce", "Enabled")
+        GetEntriesReg("Software\Microsoft\Windows\CurrentVersion\RunOnce-", "User1", "HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\RunOnce-", "Disabled")
+        GetEntriesReg("Software\Microsoft\Windows\CurrentVersion\RunOnce-", "Machine1", "HKEY_LOCAL_MACHINE\Software\Microsoft\Windows\CurrentVersion\RunOnce-", "Disabled")
+        ' Placeholder detail lines until a row is selected.
+        KryptonListBox1.Items.Add("     Product Name:")
+        KryptonListBox1.Items.Add("     Product Company:")
+        KryptonListBox1.Items.Add("     Product Version:")
+        KryptonListBox1.Items.Add("     Product Description:")
+        Change1 = True
+    End Sub
+    ''' <summary>
+    ''' Shows the selected row's state, version details and icon. itemimage is compared with
+    ''' Nothing, which for an Integer is 0, so the first block runs only for a nonzero index. With
+    ''' no selection SelectedItems(0) throws and the links keep their previous state.
+    ''' </summary>
+    Private Sub allagi(ByVal itemimage As Integer)
+
+        Try
+            If Me.Listview1.SelectedItems(0).Text <> "" Then
+
+                KryptonLinkLabel3.Enabled = False
+                KryptonLinkLabel4.Enabled = False
+                KryptonLinkLabel5.Enabled = False
+                KryptonLinkLabel6.Enabled = False
+                KryptonLinkLabel6.Enabled = False
+                KryptonLinkLabel7.Enabled = False
+                KryptonLinkLabel9.Enabled = False
+
+
+            End If
+            ' Enable only for an unchecked row, Disable only for a checked one; the context menu
+            ' reads this choice.
+            If Listview1.SelectedItems(0).Checked Then
+
+                KryptonLinkLabel3.Enabled = False
+                KryptonLinkLabel4.Enabled = True
+                KryptonLinkLabel5.Enabled = True
+                KryptonLinkLabel6.Enabled = True
+                KryptonLinkLabel7.Enabled = True
+                KryptonLinkLabel9.Enabled = True
+            Else
+                KryptonLinkLabel3.Enabled = True
+                KryptonLinkLabel4.Enabled = False
+                KryptonLinkLabel5.Enabled = True
+                KryptonLinkLabel6.Enabled = True
+                KryptonLinkLabel7.Enabled = True
+                KryptonLinkLabel9.Enabled = True
+            End If
+        Catch
+        End Try
+        KryptonListBox1.Items.Clear()
+        If itemimage <> Nothing Then
+
+            Try
+                ImageList2.Images.Clear()
+                Icons.Extract(Imagelist2, Listview1.Items(itemimage).SubItems(2).Text)
+                PictureBox1.Image = Imagelist2.Images(0)
+                Dim myFileInfo As FileVersionInfo
+                myFileInfo = FileVersionInfo.GetVersionInfo(Listview1.Items(itemimage).SubItems(2).Text)
+                KryptonListBox1.Items.Add("     Product Name:              " + (myFileInfo.ProductName))
+                KryptonListBox1.Items.Add("     Product Company:       " + (myFileInfo.CompanyName))
+                KryptonListBox1.Items.Add("     Product Version:            " + (myFileInfo.FileVersion))
+                KryptonListBox1.Items.Add("     Product Description:     " + (myFileInfo.FileDescription))
+            Catch
+                ' On failure the selected row is used below instead.
+                GoTo hello
+            End Try
+            Exit Sub
+        End If
+hello:
+        Try
+
+
+            Dim myFileInfo As FileVersionInfo
+            ' Four lines are always added, with blank values when the file has no version info or
+            ' cannot be read.
+            myFileInfo = FileVersionInfo.GetVersionInfo(Listview1.SelectedItems(0).SubItems(2).Text)
+            KryptonListBox1.Items.Add("     Product Name:              " + (myFileInfo.ProductName))
+            KryptonListBox1.Items.Add("     Product Company:       " + (myFileInfo.CompanyName))
+            KryptonListBox1.Items.Add("     Product Version:            " + (myFileInfo.FileVersion))
+            KryptonListBox1.Items.Add("     Product Description:     " + (myFileInfo.FileDescription))
+        Catch
+            KryptonListBox1.Items.Add("     Product Name:")
+            KryptonListBox1.Items.Add("     Product Company:")
+            KryptonListBox1.Items.Add("     Product Version:")
+            KryptonListBox1.Items.Add("     Product Description:")
+        End Try
+        Try
+
+            Imagelist2.Images.Clear()
+            Icons.Extract(Imagelist2, Listview1.SelectedItems(0).SubItems(2).Text)
+            PictureBox1.Image = Imagelist2.Images(0)
+
+        Catch
+            ' Icon 2 of shell32.dll stands in when the file's icon cannot be read.
+            Icons.Extract_DLL(Imagelist2, 2, "Shell32.dll")
+            PictureBox1.Image = Imagelist2.Images(0)
+        End Try
+
+    End Sub
+    ''' <summary>
+    ''' Item1 indexes Listview1.Items; every read of the row happens before RefreshEntries, which
+    ''' rebuilds the list and makes the index stale.
+    ''' </summary>
+    Private Sub Enable_(ByVal Item1 As Integer)
+
+        If Listview1.Items(Item1).SubItems(3).Text = "Directory" Then
+            ' The folder column tells which Entries folder holds the file: Entries1 goes back to
+            ' the All Users startup folder, Entries2 to the current user's.
+            If Listview1.Items(Item1).SubItems(1).Text.EndsWith("Entries1") Then
+                My.Computer.FileSystem.MoveFile(My.Computer.FileSystem.CurrentDirectory + "\Entries1\" + Listview1.Items(Item1).Text, sysdir + "Documents and Settings\All Users\Start Menu\Programs\Startup\" + Listview1.Items(Item1).Text)
+
+
+            End If
+            If Listview1.Items(Item1).SubItems(1).Text.EndsWith("Entries2") Then
+                My.Computer.FileSystem.MoveFile(My.Computer.FileSystem.CurrentDirectory + "\Entries2\" + Listview1.Items(Item1).Text, sysdir + "Documents and Settings\" + username + "\Start Menu\Programs\Startup\" + Listview1.Items(Item1).Text)
+
+            End If
+        End If
+        If Listview1.Items(Item1).SubItems(3).Text = "Machine" Then
+            ' The value is written to the live key before it is removed from the "-" key, so a
+            ' failure between the two leaves the entry in both keys rather than in neither.
+            ' DeleteValue with False does not throw when the value is already gone.
+            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\Software\Microsoft\Windows\CurrentVersion\Run", Listview1.Items(Item1).Text, Listview1.Items(Item1).SubItems(4).Text)
+            Using key As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run-", True)
+                key.DeleteValue(Listview1.Items(Item1).Text, False)
+            End Using
+        End If
+        If Listview1.Items(Item1).SubItems(3).Text = "User" Then
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", Listview1.Items(Item1).Text, Listview1.Items(Item1).SubItems(4).Text)
+            Using key As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run-", True)
+                key.DeleteValue(Listview1.Items(Item1).Text, False)
+            End Using
+
+        End If
+        If Listview1.Items(Item1).SubItems(3).Text = "User1" Then
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\RunOnce", Listview1.Items(Item1).Text, Listview1.Items(Item1).SubItems(4).Text)
+            Using key As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\RunOnce-", True)
+                key.DeleteValue(Listview1.Items(Item1).Text, False)
+            End Using
+
+
+        End If
+        If Listview1.Items(Item1).SubItems(3).Text = "Machine1" Then
+            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\Software\Microsoft\Windows\CurrentVersion\RunOnce", Listview1.Items(Item1).Text, Listview1.Items(Item1).SubItems(4).Text)
+            Using key As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\RunOnce-", True)
+                key.DeleteValue(Listview1.Items(Item1).Text, False)
+            End Using
+        End If
+        RefreshEntries()
+
+
+        ' The refresh cleared the selection, so the links are reset to off.
+        KryptonLinkLabel3.Enabled = False
+        KryptonLinkLabel4.Enabled = False
+        KryptonLinkLabel5.Enabled = False
+        KryptonLinkLabel6.Enabled = False
+        KryptonLinkLabel7.Enabled = False
+
+
+    End Sub
+    Private Sub Disable_(ByVal Item1 As Integer)
+        If Listview1.Items(Item1).SubItems(3).Text = "Directory" Then
+            ' All Users is tested first; the row's folder decides which Entries folder receives
+            ' the file.
+            If Listview1.Items(Item1).SubItems(1).Text.StartsWith(sysdir + "Documents and Settings\All Users") Then
+                My.Computer.FileSystem.MoveFile(sysdir + "Documents and Settings\All Users\Start Menu\Programs\Startup\" + Listview1.Items(Item1).Text, My.Computer.FileSystem.CurrentDirectory + "\Entries1\" + Listview1.Items(Item1).Text)
+
+            End If
+            If Listview1.Items(Item1).SubItems(1).Text.StartsWith(sysdir + "Documents and Settings\" + username) Then
+                My.Computer.FileSystem.MoveFile(sysdir + "Documents and Settings\" + username + "\Start Menu\Programs\Startup\" + Listview1.Items(Item1).Text, My.Computer.FileSystem.CurrentDirectory + "\Entries2\" + Listview1.Items(Item1).Text)
+
+            End If
+        End If
+        If Listview1.Items(Item1).SubItems(3).Text = "Machine" Then
+            ' SetValue creates the "-" key when it does not exist yet; the value is written there
+            ' before it is deleted from the live key.
+            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\Software\Microsoft\Windows\CurrentVersion\Run-", Listview1.Items(Item1).Text, Listview1.Items(Item1).SubItems(4).Text)
+            Using key As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
+                key.DeleteValue(Listview1.Items(Item1).Text, False)
+            End Using
+
+        End If
+        If Listview1.Items(Item1).SubItems(3).Text = "User" Then
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run-", Listview1.Items(Item1).Text, Listview1.Items(Item1).SubItems(4).Text)
+            Using key As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
+                key.DeleteValue(Listview1.Items(Item1).Text, False)
+            End Using
+
+        End If
+        If Listview1.Items(Item1).SubItems(3).Text = "User1" Then
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\RunOnce-", Listview1.Items(Item1).Text, Listview1.Items(Item1).SubItems(4).Text)
+            Using key As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\RunOnce", True)
+                key.DeleteValue(Listview1.Items(Item1).Text, False)
+            End Using
+
+        End If
+        If Listview1.Items(Item1).SubItems(3).Text = "Machine1" Then
+            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\Software\Microsoft\Windows\CurrentVersion\RunOnce-", Listview1.Items(Item1).Text, Listview1.Items(Item1).SubItems(4).Text)
+            Using key As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\RunOnce", True)
+                key.DeleteValue(Listview1.Items(Item1).Text, False)
+            End Using
+        End If
+        RefreshEntries()
+
+        KryptonLinkLabel3.Enabled = False
+        KryptonLinkLabel4.Enabled = False
+        KryptonLinkLabel5.Enabled = False
+        KryptonLinkLabel6.Enabled = False
+        KryptonLinkLabel7.Enabled = False
+    End Sub
+    ''' <summary>
+    ''' Folder entries are deleted permanently, not to the Recycle Bin, and only their row is
+    ''' removed, without a refresh. For registry entries the checked state picks the key: the live
+    ''' Run/RunOnce key when checked, the "-" key when not.
+    ''' </summary>
+    Private Sub Delete_(ByVal Item1 As Integer)
+
+
+        If Listview1.Items(Item1).SubItems(3).Text = "Directory" Then
+
+            ' Column 4 is the file found in the startup or Entries folder.
+            My.Computer.FileSystem.DeleteFile(Listview1.Items(Item1).SubItems(4).Text, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
+            Listview1.Items(Item1).Remove()
+            Exit Sub
+        Else
+            If Listview1.Items(Item1).Checked = True Then
+
+
+                If Listview1.Items(Item1).SubItems(3).Text = "Machine" Then
+                    Using key As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
+                        key.DeleteValue(Listview1.Items(Item1).Text, False)
+                    End Using
+                End If
+                If Listview1.Items(Item1).SubItems(3).Text = "User" Then
+                    Using key As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
+                        key.DeleteValue(Listview1.Items(Item1).Text, False)
+                    End Using
+
+                End If
+                If Listview1.Items(Item1).SubItems(3).Text = "Machine1" Then
+                    Using key As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\RunOnce", True)
+                        key.DeleteValue(Listview1.Items(Item1).Text, False)
+                    End Using
+                End If
+                If Listview1.Items(Item1).SubItems(3).Text = "User1" Then
+                    Using key As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\RunOnce", True)
+                        key.DeleteValue(Listview1.Items(Item1).Text, False)
+                    End Using
+                End If
+            Else
+                If Listview1.Items(Item1).SubItems(3).Text = "Machine" Then
+
+
+                    Using key As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run-", True)
+                        key.DeleteValue(Listview1.Items(Item1).Text, False)
+                    End Using
+                End If
+                If Listview1.Items(Item1).SubItems(3).Text = "User" Then
+                    Using key As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run-", True)
+                        key.DeleteValue(Listview1.Items(Item1).Text, False)
+                    End Using
+                End If
+                If Listview1.Items(Item1).SubItems(3).Text = "Machine1" Then
+                    Using key As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\RunOnce-", True)
+                        key.DeleteValue(Listview1.Items(Item1).Text, False)
+                    End Using
+                End If
+                If Listview1.Items(Item1).SubItems(3).Text = "User1" Then
+                    Using key As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\RunOnce-", True)
+                        key.DeleteValue(Listview1.Items(Item1).Text, False)
+                    End Using
+                End If
+            End If
+        End If
+        RefreshEntries()
+        KryptonLinkLabel3.Enabled = False
+        KryptonLinkLabel4.Enabled = False
+        KryptonLinkLabel5.Enabled = False
+        KryptonLinkLabel6.Enabled = False
+        KryptonLinkLabel7.Enabled = False
+    End Sub
+    ''' <summary>
+    ''' Two handlers share ItemChecked, each acting on one new state; Change1 keeps them idle while
+    ''' RefreshEntries sets Checked on new rows.
+    ''' </summary>
+    Private Sub ListView1_SelectedChecked(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckedEventArgs) Handles ListView1.ItemChecked
+        If Change1 = True Then
+            If e.Item.Checked Then
+                Try
+                    Enable_(e.Item.Index)
+
+                Catch
+                End Try
+
+            End If
+        End If
+    End Sub
+
+    Private Sub ListView1_SelectedCheckedFalse(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckedEventArgs) Handles ListView1.ItemChecked
+        If Change1 = True Then
+            If Not e.Item.Checked Then
+                Try
+                    Disable_(e.Item.Index)
+
+                Catch
+                End Try
+            End If
+
+        End If
+
+    End Sub
+    ''' <summary>
+    ''' Public so another form can rebuild the list.
+    ''' </summary>
+    Public Sub form2Add()
+        RefreshEntries()
+    End Sub
+
+    Private Sub KryptonLinkLabel1_LinkClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles KryptonLinkLabel1.LinkClicked
+
+        System.Diagnostics.Process.Start("http://www.startuptools.example")
+
+    End Sub
+
+End Class
+End Namespace
