@@ -92,7 +92,7 @@ Public Class AddNew
         End If
         MsgBox(Lang_Added, MsgBoxStyle.Information, Main.Text)
         Me.Close()
-        Main.Refresh_Entries()
+        Main.form2Add()
     End Sub
     Private Sub Create_ShortCut()
         Dim shell As New IWshRuntimeLibrary.WshShell
@@ -109,7 +109,7 @@ Public Class AddNew
     End Sub
     Private Sub Browse_() Handles KryptonButton2.Click
         Me.Close()
-        Main.Add_New_Click()
+        Main.OpenFile_Click()
     End Sub
     Private Sub Translation(ByVal language As Object)
         Try

@@ -7,7 +7,7 @@ Namespace MzStartUpManager
 ''' path, 3 source tag ("Directory", "User", "Machine", "User1", "Machine1"), 4 the raw command line
 ''' or the file's own path.
 ''' </summary>
-Public Class Form1
+Public Class Main
 
     ''' <summary>
     ''' Root of the system drive with its trailing backslash; every startup-folder path is built on
@@ -18,6 +18,25 @@ Public Class Form1
     ''' Account name without the domain part, used for the per-user startup folder.
     ''' </summary>
     Private username As String
+    ''' <summary>
+    ''' Name of the file under Languages, beside the exe, that AddNew reads its texts from.
+    ''' </summary>
+    Friend _Languuage_ As String = "English"
+
+    ''' <summary>
+    ''' The current user's and the All Users startup folders that RefreshEntries scans; AddNew
+    ''' offers them for its shortcuts.
+    ''' </summary>
+    Friend ReadOnly Property start_user As String
+        Get
+            Return sysdir + "Documents and Settings\" + username + "\Start Menu\Programs\Startup"
+        End Get
+    End Property
+    Friend ReadOnly Property start_common As String
+        Get
+            Return sysdir + "Documents and Settings\All Users\Start Menu\Programs\Startup"
+        End Get
+    End Property
 
     ''' <summary>
     ''' False while RefreshEntries rebuilds the list, so setting Checked on new rows does not reach
@@ -290,13 +309,13 @@ Public Class Form1
 
     End Sub
     ''' <summary>
-    ''' The chosen path goes to Form2's text box before Form2 is shown.
+    ''' The chosen path goes to AddNew's text box before AddNew is shown.
     ''' </summary>
     Private Sub OpenFileDialog1_FileOk() Handles OpenFileDialog1.FileOk
         Dim str1 As String = OpenFileDialog1.FileName
-        Form2.TextBox1.Text = str1
+        AddNew.KryptonTextBox1.Text = str1
 
-        Form2.Show()
+        AddNew.Show()
     End Sub
     Private Sub EnableButton() Handles KryptonLinkLabel3.Click
         Try
@@ -335,7 +354,7 @@ Public Class Form1
         Catch
         End Try
     End Sub
-    Private Sub OpenFile_Click() Handles KryptonLinkLabel8.Click
+    Friend Sub OpenFile_Click() Handles KryptonLinkLabel8.Click
         OpenFileDialog1.Title = "Select file..."
         OpenFileDialog1.Multiselect = False
 
@@ -424,8 +443,8 @@ Public Class Form1
             End If
         Next p
 
-        ' e.g. "C:\Windows\system32" becomes "C:\".
-        sysdir = Environment.SystemDirectory.Remove(3)
+        ' e.g. "C:" becomes "C:\".
+        sysdir = Environment.GetEnvironmentVariable("SystemDrive") + "\"
         username = My.User.Name
         Try
             Dim letknow As Integer = username.IndexOf("\")

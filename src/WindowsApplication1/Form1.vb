@@ -507,9 +507,9 @@ Partial Public Class Form1
 
     Private Sub OpenFileDialog1_FileOk(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles OpenFileDialog1.FileOk
         Dim filenamee As String = OpenFileDialog1.FileName
-        ' The chosen path is handed to Form2 through its TextBox1.
-        Form2.TextBox1.Text = filenamee
-        Form2.Show()
+        ' The chosen path is handed to AddNew through its KryptonTextBox1.
+        MzStartUpManager.AddNew.KryptonTextBox1.Text = filenamee
+        MzStartUpManager.AddNew.Show()
     End Sub
 
 
