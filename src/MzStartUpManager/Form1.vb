@@ -196,7 +196,9 @@ Public Class Main
         Try
             For Each Path As String In My.Computer.FileSystem.GetFiles(Onoma)
                 Try
-                    Dim str4 As String = Path
+                    ' Mono gives the path with "/", which Tropopoiisi takes for a switch; on Windows
+                    ' the path has none.
+                    Dim str4 As String = Path.Replace("/", "\")
                     str4 = Tropopoiisi(str4)
                     str4 = FullOnoma(str4)
                     ' The icon index is only valid while ImageList1 is not cleared on its own;
