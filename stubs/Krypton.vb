@@ -137,29 +137,20 @@ Namespace ComponentFactory.Krypton.Toolkit
     ''' The heading, description and image of one header bar of a KryptonHeaderGroup.
     ''' </summary>
     Public Class HeaderValues
-        Private ReadOnly bar As Label
+        Inherits ContentValues
 
         Public Property Description As String
 
         Public Sub New(ByVal bar As Label)
-            Me.bar = bar
+            MyBase.New(bar)
         End Sub
 
         Public Property Heading As String
             Get
-                Return bar.Text
+                Return Text
             End Get
             Set(ByVal value As String)
-                bar.Text = value
-            End Set
-        End Property
-
-        Public Property Image As Image
-            Get
-                Return bar.Image
-            End Get
-            Set(ByVal value As Image)
-                bar.Image = value
+                Text = value
             End Set
         End Property
     End Class
@@ -169,8 +160,7 @@ Namespace ComponentFactory.Krypton.Toolkit
     ''' between them.
     ''' </summary>
     Public Class KryptonHeaderGroup
-        Inherits Control
-        Implements ISupportInitialize
+        Inherits KryptonPanel
 
         Public ReadOnly Property Panel As New KryptonPanel With {.Dock = DockStyle.Fill}
         Public ReadOnly Property ValuesPrimary As HeaderValues
@@ -193,12 +183,6 @@ Namespace ComponentFactory.Krypton.Toolkit
         Protected Overrides Sub OnCreateControl()
             MyBase.OnCreateControl()
             PerformLayout()
-        End Sub
-
-        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
-        End Sub
-
-        Public Sub EndInit() Implements ISupportInitialize.EndInit
         End Sub
     End Class
 
