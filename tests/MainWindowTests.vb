@@ -60,7 +60,8 @@ Module MainWindowTests
         Pick("Details On")
         Dim details As ListBox = Find(Of ListBox)(MainWindow, "KryptonListBox1")
         Check(details.Items.Count = 4 AndAlso details.Items(0).ToString().EndsWith("MzStartUpManager"), "the product name of the selected file")
-        Check(Find(Of PictureBox)(MainWindow, "PictureBox1").Image IsNot Nothing, "the file's icon")
+        Dim icon As Image = Find(Of PictureBox)(MainWindow, "PictureBox1").Image
+        Check(icon IsNot Nothing AndAlso icon.Width = 32, "the file's 32 px icon")
         Check(Not Find(Of Control)(MainWindow, "KryptonLinkLabel3").Enabled AndAlso Find(Of Control)(MainWindow, "KryptonLinkLabel4").Enabled, "a ticked row offers Disable")
         Row("Details Off").Selected = True
         GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(List(), {New KeyEventArgs(Keys.Down)})

@@ -49,6 +49,7 @@ Module Runner
         start.EnvironmentVariables("PATH") = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/explorer/bin")) & ":" & Environment.GetEnvironmentVariable("PATH")
         Using child As Process = Process.Start(start)
             child.WaitForExit()
+            Directory.Delete(fresh, True)
             Return child.ExitCode
         End Using
     End Function
