@@ -10,18 +10,18 @@ Namespace IWshRuntimeLibrary
     End Class
 
     Public Class WshShortcut
-        Public ReadOnly Property FullName As String
+        Private ReadOnly link As String
         Public Property TargetPath As String
         Public Property WindowStyle As Integer
         Public Property Description As String
         Public Property WorkingDirectory As String
 
-        Public Sub New(ByVal FullName As String)
-            Me.FullName = FullName
+        Public Sub New(ByVal link As String)
+            Me.link = link
         End Sub
 
         Public Sub Save()
-            IO.File.WriteAllLines(FullName, {"TargetPath=" & TargetPath, "WindowStyle=" & WindowStyle, "Description=" & Description, "WorkingDirectory=" & WorkingDirectory})
+            IO.File.WriteAllLines(link, {"TargetPath=" & TargetPath, "WindowStyle=" & WindowStyle, "Description=" & Description, "WorkingDirectory=" & WorkingDirectory})
         End Sub
     End Class
 
