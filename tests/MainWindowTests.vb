@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' Jobs 1 to 9: the main window from the program's start.
+''' Jobs 1 to 8: the main window from the program's start.
 ''' </summary>
 Module MainWindowTests
     ''' <summary>
