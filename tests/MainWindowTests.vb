@@ -130,6 +130,19 @@ Module MainWindowTests
                 Check(Value(hive, key, name) Is Nothing AndAlso Row(name) Is Nothing, name & " deleted")
             Next
         Next
+        For Each entry As (Folder As String, Way As String) In {(Path.Combine(Root, "work", "Entries2"), "link"), (StartupFolder(False), "menu")}
+            Dim name As String = "gone by " & entry.Way & ".sh"
+            File.Copy(Tool, Path.Combine(entry.Folder, name))
+            Refresh()
+            Pick(name)
+            If entry.Way = "link" Then
+                Reply("OK")
+                Link("KryptonLinkLabel5")
+            Else
+                Menu("Delete")
+            End If
+            Check(Not File.Exists(Path.Combine(entry.Folder, name)) AndAlso Row(name) Is Nothing AndAlso Not MainWindow.IsDisposed, name & " deleted")
+        Next
     End Sub
 
     Sub RunProgram()
