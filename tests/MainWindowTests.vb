@@ -145,14 +145,17 @@ Module MainWindowTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' A command's switches, after "/" or "-", are left out of the path that runs.
+    ''' </summary>
     Sub RunProgram()
-        Put(Registry.CurrentUser, "Run", "Runner", Win(Tool))
-        Refresh()
-        For Each way As String In {"link", "menu"}
+        For Each entry As (Name As String, Command As String, Way As String) In {("Runner", Win(Tool), "link"), ("Runner", Win(Tool), "menu"), ("Slash Switch", Win(Tool) & " /s", "link"), ("Dash Switch", Win(Tool) & " -q", "link")}
+            Put(Registry.CurrentUser, "Run", entry.Name, entry.Command)
+            Refresh()
             File.Delete(Tool & ".ran")
-            Pick("Runner")
-            If way = "link" Then Link("KryptonLinkLabel6") Else Menu("Run")
-            WaitFor(Function() File.Exists(Tool & ".ran"), "the program to run by " & way)
+            Pick(entry.Name)
+            If entry.Way = "link" Then Link("KryptonLinkLabel6") Else Menu("Run")
+            WaitFor(Function() File.Exists(Tool & ".ran"), entry.Name & " to run by " & entry.Way)
         Next
     End Sub
 

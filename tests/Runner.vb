@@ -18,7 +18,7 @@ Module Runner
         ("enable and disable move values between the live and the - keys", AddressOf MainWindowTests.EnableDisableValues),
         ("enable moves Entries1 and Entries2 files into the Startup folders", AddressOf MainWindowTests.EnableEntriesFiles),
         ("delete removes files, and values from the live or the - key; Cancel keeps them", AddressOf MainWindowTests.Delete),
-        ("run program runs the resolved path", AddressOf MainWindowTests.RunProgram),
+        ("run program runs the resolved path without its switches", AddressOf MainWindowTests.RunProgram),
         ("open folder hands the folder to explorer", AddressOf MainWindowTests.OpenFolder),
         ("add new entry opens AddNew with its texts, name and lists", AddressOf AddNewTests.Opens),
         ("AddNew adds registry values and the list shows them", AddressOf AddNewTests.AddsValues),

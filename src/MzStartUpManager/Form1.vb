@@ -129,7 +129,7 @@ Public Class Main
 
         End Try
         Try
-            name = name.Trim(Chr(34))
+            name = name.Trim(Chr(34), " "c)
         Catch
 
         End Try
