@@ -92,19 +92,22 @@ Module MainWindowTests
         Next
     End Sub
 
-    Sub EnableEntriesFiles()
+    Sub EnableDisableFiles()
         For Each entry As (Folder As String, Common As Boolean, Way As String) In {("Entries1", True, "link"), ("Entries2", False, "tick")}
-            Dim name As String = "back " & entry.Folder & ".sh"
-            File.Copy(Tool, Path.Combine(Root, "work", entry.Folder, name))
+            Dim name As String = "moved " & entry.Folder & ".sh"
+            Dim started As String = Path.Combine(StartupFolder(entry.Common), name), stopped As String = Path.Combine(Root, "work", entry.Folder, name)
+            File.Copy(Tool, started)
             Refresh()
-            If entry.Way = "link" Then
-                Pick(name)
-                Link("KryptonLinkLabel3")
-            Else
-                Row(name).Checked = True
-            End If
-            Check(File.Exists(Path.Combine(StartupFolder(entry.Common), name)) AndAlso Not File.Exists(Path.Combine(Root, "work", entry.Folder, name)), name & " moved to its Startup folder")
-            Check(Row(name).Checked, name & " row ticked")
+            For Each enable As Boolean In {False, True}
+                If entry.Way = "link" Then
+                    Pick(name)
+                    Link(If(enable, "KryptonLinkLabel3", "KryptonLinkLabel4"))
+                Else
+                    Row(name).Checked = enable
+                End If
+                Check(File.Exists(If(enable, started, stopped)) AndAlso Not File.Exists(If(enable, stopped, started)), name & " moved to " & If(enable, "its Startup folder", entry.Folder))
+                Check(Row(name).Checked = enable, name & " row tick")
+            Next
         Next
     End Sub
 

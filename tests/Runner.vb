@@ -16,7 +16,7 @@ Module Runner
         ("refresh lists every source with its tick", AddressOf MainWindowTests.ListsEverySource),
         ("details and links follow the selected row", AddressOf MainWindowTests.DetailsFollowSelection),
         ("enable and disable move values between the live and the - keys", AddressOf MainWindowTests.EnableDisableValues),
-        ("enable moves Entries1 and Entries2 files into the Startup folders", AddressOf MainWindowTests.EnableEntriesFiles),
+        ("disable and enable move files between the Startup folders and Entries1 and Entries2", AddressOf MainWindowTests.EnableDisableFiles),
         ("delete removes files, and values from the live or the - key; Cancel keeps them", AddressOf MainWindowTests.Delete),
         ("run program runs the resolved path without its switches", AddressOf MainWindowTests.RunProgram),
         ("open folder hands the folder to explorer", AddressOf MainWindowTests.OpenFolder),

@@ -205,7 +205,7 @@ Public Class Main
                     ' RefreshEntries clears it together with the rows.
                     Dim lvi As ListViewItem = Listview1.Items.Add((My.Computer.FileSystem.GetFileInfo(str4).Name), ExIcon(str4))
 
-                    lvi.SubItems.Add(My.Computer.FileSystem.GetFileInfo(str4).Directory.FullName)
+                    lvi.SubItems.Add(My.Computer.FileSystem.GetFileInfo(str4).Directory.FullName.Replace("/", "\"))
                     lvi.SubItems.Add(str4)
                     lvi.SubItems.Add("Directory")
                     ' Column 4 keeps the file's own path in the folder, which Delete_ removes.
@@ -445,8 +445,8 @@ Public Class Main
             End If
         Next p
 
-        ' e.g. "C:" becomes "C:\".
-        sysdir = Environment.GetEnvironmentVariable("SystemDrive") + "\"
+        ' e.g. "C:" becomes "C:\". Under Mono the folder may be given with "/".
+        sysdir = Environment.GetEnvironmentVariable("SystemDrive").Replace("/", "\") + "\"
         username = My.User.Name
         Try
             Dim letknow As Integer = username.IndexOf("\")
