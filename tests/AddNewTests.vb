@@ -37,7 +37,7 @@ Module AddNewTests
             Check(Messages.Last() = "Select file...", "the file dialog asks for the file")
             Check(form.Text = Text("addn") AndAlso Find(Of Control)(form, "KryptonLabel1").Text = Text("file") AndAlso Find(Of Control)(form, "KryptonLabel4").Text = Text("desr") AndAlso
                   Find(Of Control)(form, "KryptonLabel3").Text = Text("strl") AndAlso Find(Of Control)(form, "KryptonButton1").Text = Text("addw") AndAlso Find(Of Control)(form, "KryptonButton2").Text = Text("brws"), "the texts of the language file")
-            Check(Find(Of TextBox)(form, "KryptonTextBox1").Text = Tool AndAlso Find(Of TextBox)(form, "KryptonTextBox3").Text = "tool", "the path and the name without its extension")
+            Check(Find(Of TextBox)(form, "KryptonTextBox1").Text = Win(Tool) AndAlso Find(Of TextBox)(form, "KryptonTextBox3").Text = "tool", "the path and the name without its extension")
             Dim locations As ComboBox = Find(Of ComboBox)(form, "ComboBox1"), keys As ComboBox = Find(Of ComboBox)(form, "ComboBox2")
             Check(locations.Items.Cast(Of String)().SequenceEqual({Text("curu"), Text("allu")}), "current user and all users")
             Check(keys.Items.Count = 9 AndAlso keys.Text = "SOFTWARE\Microsoft\Windows\CurrentVersion\Run" AndAlso keys.Items(8) = StartupFolder(False), "eight keys and the user's Startup folder")
@@ -49,12 +49,12 @@ Module AddNewTests
     End Sub
 
     ''' <summary>
-    ''' The path is typed the Windows way: the list reads a command up to its first "/".
+    ''' The path is the one the file dialog gave; the list reads a command up to its first "/".
     ''' </summary>
     Sub AddsValues()
         For Each entry As (Name As String, Hive As RegistryKey, Location As Integer, Key As Integer) In {("Added Run", Registry.CurrentUser, 0, 0), ("Added Once", Registry.CurrentUser, 0, 5), ("Added Machine", Registry.LocalMachine, 1, 0)}
             Dim form As MzStartUpManager.AddNew = OpenAddNew(Tool)
-            Add(form, Win(Tool), entry.Name, entry.Location, entry.Key, 1)
+            Add(form, Find(Of TextBox)(form, "KryptonTextBox1").Text, entry.Name, entry.Location, entry.Key, 1)
             Check(Value(entry.Hive, If(entry.Key = 5, "RunOnce", "Run"), entry.Name) = Win(Tool), entry.Name & " is in the registry")
             Check(Messages.Last() = Text("lnga") AndAlso form.IsDisposed, "the message, and the dialog closes")
             Check(Row(entry.Name) IsNot Nothing, "the list shows " & entry.Name)
@@ -107,7 +107,7 @@ Module AddNewTests
         Click(Find(Of Button)(form, "KryptonButton2"))
         Dim again As MzStartUpManager.AddNew = Application.OpenForms.OfType(Of MzStartUpManager.AddNew)().Single()
         Check(form.IsDisposed AndAlso Messages.Last() = "Select file...", "AddNew closes and the file dialog opens")
-        Check(Find(Of TextBox)(again, "KryptonTextBox1").Text = other, "the new path is in AddNew")
+        Check(Find(Of TextBox)(again, "KryptonTextBox1").Text = Win(other), "the new path is in AddNew")
         again.Close()
     End Sub
 End Module

@@ -314,7 +314,8 @@ Public Class Main
     ''' The chosen path goes to AddNew's text box before AddNew is shown.
     ''' </summary>
     Private Sub OpenFileDialog1_FileOk() Handles OpenFileDialog1.FileOk
-        Dim str1 As String = OpenFileDialog1.FileName
+        ' Mono gives the path with "/", which the list takes for a switch; on Windows it has none.
+        Dim str1 As String = OpenFileDialog1.FileName.Replace("/", "\")
         AddNew.KryptonTextBox1.Text = str1
 
         AddNew.Show()
