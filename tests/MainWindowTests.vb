@@ -149,10 +149,17 @@ Module MainWindowTests
     End Sub
 
     ''' <summary>
-    ''' A command's switches, after "/" or "-", are left out of the path that runs.
+    ''' A command's switches, after "/" or "-", and a quoted path's arguments are left out of the
+    ''' path that runs; %systemroot% is the Windows folder on the system drive.
     ''' </summary>
     Sub RunProgram()
-        For Each entry As (Name As String, Command As String, Way As String) In {("Runner", Win(Tool), "link"), ("Runner", Win(Tool), "menu"), ("Slash Switch", Win(Tool) & " /s", "link"), ("Dash Switch", Win(Tool) & " -q", "link")}
+        Dim system32 As String = Path.Combine(Root, "drive", "Windows", "system32"), dashed As String = Path.Combine(Root, "my-tools")
+        For Each folder As String In {system32, dashed}
+            Directory.CreateDirectory(folder)
+            File.Copy(Tool, Path.Combine(folder, "tool.sh"))
+        Next
+        For Each entry As (Name As String, Command As String, Way As String) In {("Runner", Win(Tool), "link"), ("Runner", Win(Tool), "menu"), ("Slash Switch", Win(Tool) & " /s", "link"), ("Dash Switch", Win(Tool) & " -q", "link"),
+                           ("Dash Folder", Win(Path.Combine(dashed, "tool.sh")) & " -q", "link"), ("Quoted Argument", """" & Win(Tool) & """ ""log.txt""", "link"), ("System Root", "%systemroot%\system32\tool.sh", "link")}
             Put(Registry.CurrentUser, "Run", entry.Name, entry.Command)
             Refresh()
             File.Delete(Tool & ".ran")

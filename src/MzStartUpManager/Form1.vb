@@ -59,9 +59,9 @@ Public Class Main
         Dim arxi As Boolean = name.StartsWith(Chr(34))
         Try
             If arxi = True Then
-                ' The last quote closes the quoted path; everything after it, arguments included,
+                ' The second quote closes the quoted path; everything after it, arguments included,
                 ' is dropped.
-                Dim tel As Integer = name.LastIndexOf("""")
+                Dim tel As Integer = name.IndexOf("""", 1)
 
                 name = name.Remove(tel)
                 name = name.Trim(Chr(34))
@@ -90,9 +90,9 @@ Public Class Main
 
                 Dim dot As Integer = name.LastIndexOf(".")
                 Dim except As Integer = name.LastIndexOf("-")
-                ' Cuts at the first hyphen, but only when the last hyphen lies after the last dot,
-                ' e.g. "C:\app.exe -q" is cut before "-q".
-                If dot <> -1 And except > dot Then name = name.Remove(name.IndexOf("-"))
+                ' Cuts at the first hyphen after the last dot, so hyphens in folder names stay,
+                ' e.g. "C:\my-tools\app.exe -q" is cut before "-q".
+                If dot <> -1 And except > dot Then name = name.Remove(name.IndexOf("-", dot))
 
             End If
         Catch
@@ -122,7 +122,7 @@ Public Class Main
 
             If arxi = True Then
 
-                name = name.Replace("%systemroot%", Environment.SystemDirectory)
+                name = name.Replace("%systemroot%", sysdir + "Windows")
 
             End If
         Catch
