@@ -420,18 +420,24 @@ Public Class Main
     End Sub
     Private Sub ContextMenuStrip_Enable() Handles ToolStripMenuItem2.Click
 
-        If ToolStripMenuItem2.Text = "Enable" Then
-            Enable_(Listview1.SelectedItems(0).Index)
-        Else
-            Disable_(Listview1.SelectedItems(0).Index)
+        Try
+            If ToolStripMenuItem2.Text = "Enable" Then
+                Enable_(Listview1.SelectedItems(0).Index)
+            Else
+                Disable_(Listview1.SelectedItems(0).Index)
 
-        End If
+            End If
+        Catch
+        End Try
     End Sub
     ''' <summary>
     ''' Unlike Delete_Item, this asks for no confirmation.
     ''' </summary>
     Private Sub DeleteMenustrip() Handles ToolStripMenuItem4.Click
-        Delete_(Listview1.SelectedItems(0).Index)
+        Try
+            Delete_(Listview1.SelectedItems(0).Index)
+        Catch
+        End Try
     End Sub
 
     Private Sub Form1_Load() Handles MyBase.Load
