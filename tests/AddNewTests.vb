@@ -46,6 +46,15 @@ Module AddNewTests
         Finally
             form.Close()
         End Try
+        Dim language As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Languages", "English.xml")
+        File.Move(language, language & ".away")
+        Try
+            form = OpenAddNew(Tool)
+            Check(Messages.Last() = "Error, loading language." AndAlso Find(Of ComboBox)(form, "ComboBox1").Items.Count = 2 AndAlso Find(Of ComboBox)(form, "ComboBox2").Items.Count = 9, "without its language file AddNew says so and still opens with its lists")
+            form.Close()
+        Finally
+            File.Move(language & ".away", language)
+        End Try
     End Sub
 
     ''' <summary>

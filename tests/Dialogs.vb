@@ -16,12 +16,13 @@ Module Dialogs
     End Sub
 
     ''' <summary>
-    ''' Types the file into the file dialog's name box and opens it.
+    ''' Types the file into the file dialog's name box and opens it once this answer returns, so
+    ''' that a dialog opening after it is answered too.
     ''' </summary>
     Friend Sub ChooseFile(ByVal file As String)
         answers.Enqueue(Sub(dialog)
                             dialog.Controls.OfType(Of ComboBox)().First(Function(box) box.DropDownStyle = ComboBoxStyle.DropDown).Text = file
-                            Press(dialog, "Open")
+                            dialog.BeginInvoke(Sub() Press(dialog, "Open"))
                         End Sub)
     End Sub
 

@@ -3,8 +3,8 @@ Imports System.Xml
 Namespace MzStartUpManager
 Public Class AddNew
 #Region "Language Vars"
-    Private Lang_All_Users As String
-    Private Lang_Current_Users As String
+    Private Lang_All_Users As String = "All users"
+    Private Lang_Current_Users As String = "Current user"
     Private Lang_Added As String
     Private Lang_(4) As String
 #End Region
