@@ -18,7 +18,7 @@ Public Class AddNew
         If file_wo_extension = "" Then
             KryptonTextBox3.Text = My.Computer.FileSystem.GetFileInfo(KryptonTextBox1.Text).Name
         Else
-            KryptonTextBox3.Text = My.Computer.FileSystem.GetFileInfo(KryptonTextBox1.Text).Name.Replace(file_wo_extension, "")
+            KryptonTextBox3.Text = IO.Path.GetFileNameWithoutExtension(My.Computer.FileSystem.GetFileInfo(KryptonTextBox1.Text).Name)
         End If
         ComboBox1.Items.Insert(0, Lang_Current_Users)
         ComboBox1.Items.Insert(1, Lang_All_Users)
