@@ -233,15 +233,19 @@ Public Class Main
 
         If RegRoot = "User" Or RegRoot = "User1" Then
             Try
-                For Each Registry As String In My.Computer.Registry.CurrentUser.OpenSubKey(Onoma).GetValueNames()
+                Dim key As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey(Onoma)
+                For Each Registry As String In key.GetValueNames()
                     Try
 
                         Dim str1 As String = Tropopoiisi(My.Computer.Registry.GetValue(RegKey, Registry, ""))
                         str1 = FullOnoma(str1)
+                        ' The folder is read before the row is added, so a command that cannot be
+                        ' resolved adds no row.
+                        Dim folder As String = My.Computer.FileSystem.GetFileInfo(str1).Directory.FullName
                         ' The row name is the registry value name, which Enable_, Disable_ and
                         ' Delete_ use as the value to write or delete.
                         Dim lvi As ListViewItem = Listview1.Items.Add(Registry, ExIcon(str1))
-                        lvi.SubItems.Add(My.Computer.FileSystem.GetFileInfo(str1).Directory.FullName)
+                        lvi.SubItems.Add(folder)
                         lvi.SubItems.Add(str1)
                         lvi.SubItems.Add(RegRoot)
                         ' The unmodified command line, copied back verbatim when the entry moves
@@ -257,19 +261,22 @@ Public Class Main
                     End Try
 
                 Next
+                key.Close()
 
             Catch
             End Try
 
         Else
             Try
-                For Each Registry As String In My.Computer.Registry.LocalMachine.OpenSubKey(Onoma).GetValueNames()
+                Dim key As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.OpenSubKey(Onoma)
+                For Each Registry As String In key.GetValueNames()
 
                     Try
                         Dim str1 As String = Tropopoiisi(My.Computer.Registry.GetValue(RegKey, Registry, ""))
                         str1 = FullOnoma(str1)
+                        Dim folder As String = My.Computer.FileSystem.GetFileInfo(str1).Directory.FullName
                         Dim lvi As ListViewItem = Listview1.Items.Add(Registry, ExIcon(str1))
-                        lvi.SubItems.Add(My.Computer.FileSystem.GetFileInfo(str1).Directory.FullName)
+                        lvi.SubItems.Add(folder)
                         lvi.SubItems.Add(str1)
                         lvi.SubItems.Add(RegRoot)
                         lvi.SubItems.Add(My.Computer.Registry.GetValue(RegKey, Registry, ""))
@@ -284,6 +291,7 @@ Public Class Main
                     End Try
 
                 Next
+                key.Close()
             Catch
             End Try
         End If
