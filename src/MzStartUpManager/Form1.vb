@@ -358,9 +358,9 @@ Public Class Main
         Try
 
 
-            ' Quoting keeps a path with spaces as one program name; only the resolved path runs,
-            ' without the entry's arguments.
-            Shell("""" + Listview1.SelectedItems(0).SubItems(2).Text + """", AppWinStyle.NormalFocus)
+            ' The resolved path is opened as the shell opens a file, so a shortcut in a Startup
+            ' folder runs too; the entry's arguments are left out.
+            Process.Start(Listview1.SelectedItems(0).SubItems(2).Text)
 
         Catch
         End Try
@@ -368,6 +368,9 @@ Public Class Main
     Friend Sub OpenFile_Click() Handles KryptonLinkLabel8.Click
         OpenFileDialog1.Title = "Select file..."
         OpenFileDialog1.Multiselect = False
+        ' The dialog leaves the current directory as it was, where RefreshEntries reads Entries1 and
+        ' Entries2.
+        OpenFileDialog1.RestoreDirectory = True
 
         OpenFileDialog1.FileName = "Gartalin StartUp Manager.exe"
         OpenFileDialog1.Filter = "All files (*.*)|*.*"
