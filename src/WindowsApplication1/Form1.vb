@@ -78,10 +78,10 @@ Partial Public Class Form1
         Dim lastQuote, slashPos, dotPos, dashPos As Integer
         Dim sysDir As String
         Try
-            ' Only a command that starts with a quote is cut at its last quote, e.g.
+            ' Only a command that starts with a quote is cut at its closing quote, e.g.
             ' "C:\App\a.exe" /min becomes C:\App\a.exe once the leading quote is trimmed.
             If check Then
-                lastQuote = result.LastIndexOf("""")
+                lastQuote = result.IndexOf("""", 1)
                 result = result.Remove(lastQuote)
                 result = result.Trim(Chr(34))
             End If
@@ -199,12 +199,13 @@ Partial Public Class Form1
         Dim userStartup As String
         Dim cuNames As Object = cuRun.GetValueNames()
         Dim lmNames As Object = lmRun.GetValueNames()
-        compNameLength = My.Computer.Name.Length
+        ' The part before the backslash is the domain or the computer name.
+        compNameLength = My.User.Name.IndexOf("\")
         UsNae = My.User.Name.Remove(0, compNameLength + 1)
         userStartup = "C:\Documents and Settings\" & UsNae & "\Start Menu\Programs\Startup"
         cuRunExists = False
         Try
-            If My.Computer.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run") IsNot Nothing Then
+            If cuRun IsNot Nothing Then
                 cuRunExists = True
             End If
         Finally
@@ -238,7 +239,7 @@ Partial Public Class Form1
         End If
         lmRunExists = False
         Try
-            If My.Computer.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run") IsNot Nothing Then
+            If lmRun IsNot Nothing Then
                 lmRunExists = True
             End If
         Finally
@@ -309,7 +310,7 @@ Partial Public Class Form1
         lmDisabled = My.Computer.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run-")
         cuDisabledExists = False
         Try
-            If My.Computer.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run-") IsNot Nothing Then
+            If cuDisabled IsNot Nothing Then
                 cuDisabledExists = True
             End If
         Finally
@@ -334,7 +335,7 @@ Partial Public Class Form1
         End If
         lmDisabledExists = False
         Try
-            If My.Computer.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run-") IsNot Nothing Then
+            If lmDisabled IsNot Nothing Then
                 lmDisabledExists = True
             End If
         Finally
@@ -357,6 +358,10 @@ Partial Public Class Form1
                 End Try
             Next
         End If
+        cuRun.Close()
+        lmRun.Close()
+        If cuDisabledExists Then cuDisabled.Close()
+        If lmDisabledExists Then lmDisabled.Close()
         ' Disabled Startup-folder files are kept in Entries1 (all users) and Entries2 (per user)
         ' under the current directory. Disable, Enable and this scan must all see the same current
         ' directory.
@@ -500,6 +505,9 @@ Partial Public Class Form1
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
         OpenFileDialog1.Title = "Select file..."
         OpenFileDialog1.Multiselect = False
+        ' The dialog leaves the current directory as it was, where Refreshhh reads Entries1 and
+        ' Entries2.
+        OpenFileDialog1.RestoreDirectory = True
         OpenFileDialog1.FileName = "Gartalin StartUp Manager.exe"
         OpenFileDialog1.Filter = "All files (*.*)|*.*"
         OpenFileDialog1.ShowDialog()
@@ -516,8 +524,13 @@ Partial Public Class Form1
     Private Sub ToolStripButton4_Click() Handles ToolStripButton4.Click
         Try
             If ListView1.SelectedItems(0).Text <> "" Then
-                ' The stored command runs as is, arguments included.
-                Shell(ListView1.SelectedItems(0).SubItems(1).Text, AppWinStyle.NormalFocus)
+                ' A registry command runs as is, arguments included; a file from a Startup or an
+                ' Entries folder, usually a shortcut, is opened as the shell opens it.
+                If ListView1.SelectedItems(0).SubItems(3).Text = 3 Or ListView1.SelectedItems(0).SubItems(3).Text = 4 Or ListView1.SelectedItems(0).SubItems(3).Text = 7 Or ListView1.SelectedItems(0).SubItems(3).Text = 8 Then
+                    Process.Start(ListView1.SelectedItems(0).SubItems(1).Text)
+                Else
+                    Shell(ListView1.SelectedItems(0).SubItems(1).Text, AppWinStyle.NormalFocus)
+                End If
             End If
         Catch
             MsgBox("Error. Please, make sure that you have selected an item first.")
@@ -596,7 +609,7 @@ Partial Public Class Form1
             If ListView1.SelectedItems(0).Text <> "" Then
                 Dim data As String = ListView1.SelectedItems(0).SubItems(1).Text
                 Dim best As String = Tropopoiisi(data)
-                Dim fInfo As FileInfo = My.Computer.FileSystem.GetFileInfo(best)
+                Dim fInfo As FileInfo = My.Computer.FileSystem.GetFileInfo(FullOnoma(best))
                 Dim fol As String = fInfo.DirectoryName
                 ' The folder is quoted so a path with spaces reaches Explorer as one argument.
                 Shell("explorer " & Chr(34) & fol & Chr(34), AppWinStyle.NormalFocus)
