@@ -90,10 +90,7 @@ Module MainWindowTests
                 Check(Row(name).Checked = enable, name & " row tick")
             Next
         Next
-        List().SelectedItems.Clear()
-        Dim rows As Integer = List().Items.Count
-        Menu("Enable")
-        Check(List().Items.Count = rows AndAlso Not MainWindow.IsDisposed, "the menu's Enable with no row selected does nothing")
+        MenuWithNoRow("Enable")
     End Sub
 
     Sub EnableDisableFiles()
@@ -150,10 +147,14 @@ Module MainWindowTests
             End If
             Check(Not File.Exists(Path.Combine(entry.Folder, name)) AndAlso Row(name) Is Nothing AndAlso Not MainWindow.IsDisposed, name & " deleted")
         Next
+        MenuWithNoRow("Delete")
+    End Sub
+
+    Private Sub MenuWithNoRow(ByVal text As String)
         List().SelectedItems.Clear()
         Dim rows As Integer = List().Items.Count
-        Menu("Delete")
-        Check(List().Items.Count = rows AndAlso Not MainWindow.IsDisposed, "the menu's Delete with no row selected does nothing")
+        Menu(text)
+        Check(List().Items.Count = rows AndAlso Not MainWindow.IsDisposed, "the menu's " & text & " with no row selected does nothing")
     End Sub
 
     ''' <summary>
