@@ -56,14 +56,14 @@ Public Class Main
         ' the previous step made it. Example: "\"C:\Tools\app.exe\" /min" becomes
         ' "C:\Tools\app.exe".
         Dim name As String = onomaarxeiou
-        Dim arxi As Boolean = name.StartsWith(Chr(34))
+        Dim check As Boolean = name.StartsWith(Chr(34))
         Try
-            If arxi = True Then
+            If check = True Then
                 ' The second quote closes the quoted path; everything after it, arguments included,
                 ' is dropped.
-                Dim tel As Integer = name.IndexOf("""", 1)
+                Dim lastQuote As Integer = name.IndexOf("""", 1)
 
-                name = name.Remove(tel)
+                name = name.Remove(lastQuote)
                 name = name.Trim(Chr(34))
 
             End If
@@ -73,26 +73,26 @@ Public Class Main
         Try
             ' An unquoted command is cut before its first "/", so switches such as "/s" are
             ' dropped.
-            Dim change As Integer = name.IndexOf("/")
+            Dim slashPos As Integer = name.IndexOf("/")
 
-            If change <> -1 Then
-                name = name.Remove(change)
+            If slashPos <> -1 Then
+                name = name.Remove(slashPos)
             End If
         Catch
 
         End Try
 
         Try
-            arxi = name.Contains("-")
+            check = name.Contains("-")
 
-            If arxi = True Then
+            If check = True Then
 
 
-                Dim dot As Integer = name.LastIndexOf(".")
-                Dim except As Integer = name.LastIndexOf("-")
+                Dim dotPos As Integer = name.LastIndexOf(".")
+                Dim dashPos As Integer = name.LastIndexOf("-")
                 ' Cuts at the first hyphen after the last dot, so hyphens in folder names stay,
                 ' e.g. "C:\my-tools\app.exe -q" is cut before "-q".
-                If dot <> -1 And except > dot Then name = name.Remove(name.IndexOf("-", dot))
+                If dotPos <> -1 And dashPos > dotPos Then name = name.Remove(name.IndexOf("-", dotPos))
 
             End If
         Catch
@@ -101,9 +101,9 @@ Public Class Main
         Try
             ' Contains and Replace match case exactly, so these variables are expanded only in the
             ' spelling written here.
-            arxi = name.Contains("%ProgramFiles%")
+            check = name.Contains("%ProgramFiles%")
 
-            If arxi = True Then
+            If check = True Then
 
                 name = name.Replace("%ProgramFiles%", sysdir + "Program Files")
 
@@ -118,9 +118,9 @@ Public Class Main
         End Try
 
         Try
-            arxi = name.Contains("%systemroot%")
+            check = name.Contains("%systemroot%")
 
-            If arxi = True Then
+            If check = True Then
 
                 name = name.Replace("%systemroot%", sysdir + "Windows")
 
@@ -141,31 +141,26 @@ Public Class Main
     ''' Windows folder before system32. Returns "" when GetFileInfo rejects the name and neither
     ''' folder has it.
     ''' </summary>
-    Private Function FullOnoma(ByVal str3) As String
+    Private Function FullOnoma(ByVal fileName) As String
         Try
 
-            Dim dot As IO.FileInfo = My.Computer.FileSystem.GetFileInfo(str3)
-            Dim dot2 As String = dot.FullName
-
-            FullOnoma = dot2
+            FullOnoma = My.Computer.FileSystem.GetFileInfo(fileName).FullName
         Catch
             FullOnoma = ""
         End Try
 
         Try
 
-            Dim domainame As Boolean = 0
-            domainame = My.Computer.FileSystem.FileExists(sysdir + "Windows\" & str3)
-            Dim system32 As Boolean = 0
-            system32 = My.Computer.FileSystem.FileExists(sysdir + "Windows\system32\" & str3)
-            If domainame = True Then
+            Dim inWindows As Boolean = My.Computer.FileSystem.FileExists(sysdir + "Windows\" & fileName)
+            Dim inSystem32 As Boolean = My.Computer.FileSystem.FileExists(sysdir + "Windows\system32\" & fileName)
+            If inWindows = True Then
 
-                Return sysdir + "Windows\" & str3
+                Return sysdir + "Windows\" & fileName
 
             End If
-            If system32 = True Then
+            If inSystem32 = True Then
 
-                Return sysdir + "Windows\system32\" & str3
+                Return sysdir + "Windows\system32\" & fileName
 
             End If
 
@@ -178,9 +173,9 @@ Public Class Main
     ''' Returns the ImageList1 index for the file's icon; if extraction throws, icon 2 of
     ''' shell32.dll is used instead.
     ''' </summary>
-    Private Function ExIcon(ByVal FullOnoma) As Integer
+    Private Function ExIcon(ByVal fullPath) As Integer
         Try
-            Return Icons.Extract(ImageList1, FullOnoma)
+            Return Icons.Extract(ImageList1, fullPath)
 
         Catch
             Return Icons.Extract_DLL(ImageList1, 2, "shell32.dll")
@@ -194,22 +189,22 @@ Public Class Main
     Private Sub GetEntriesDir(ByVal Onoma, ByVal Enabled) 'Onoma einai to the path tou fakelou
 
         Try
-            For Each Path As String In My.Computer.FileSystem.GetFiles(Onoma)
+            For Each entry As String In My.Computer.FileSystem.GetFiles(Onoma)
                 Try
                     ' Mono gives the path with "/", which Tropopoiisi takes for a switch; on Windows
                     ' the path has none.
-                    Dim str4 As String = Path.Replace("/", "\")
-                    str4 = Tropopoiisi(str4)
-                    str4 = FullOnoma(str4)
+                    Dim fullPath As String = entry.Replace("/", "\")
+                    fullPath = Tropopoiisi(fullPath)
+                    fullPath = FullOnoma(fullPath)
                     ' The icon index is only valid while ImageList1 is not cleared on its own;
                     ' RefreshEntries clears it together with the rows.
-                    Dim lvi As ListViewItem = Listview1.Items.Add((My.Computer.FileSystem.GetFileInfo(str4).Name), ExIcon(str4))
+                    Dim lvi As ListViewItem = Listview1.Items.Add((My.Computer.FileSystem.GetFileInfo(fullPath).Name), ExIcon(fullPath))
 
-                    lvi.SubItems.Add(My.Computer.FileSystem.GetFileInfo(str4).Directory.FullName.Replace("/", "\"))
-                    lvi.SubItems.Add(str4)
+                    lvi.SubItems.Add(My.Computer.FileSystem.GetFileInfo(fullPath).Directory.FullName.Replace("/", "\"))
+                    lvi.SubItems.Add(fullPath)
                     lvi.SubItems.Add("Directory")
                     ' Column 4 keeps the file's own path in the folder, which Delete_ removes.
-                    lvi.SubItems.Add(Path)
+                    lvi.SubItems.Add(entry)
                     If Enabled = "Enabled" Then
                         lvi.Checked = True
                     Else
@@ -234,23 +229,23 @@ Public Class Main
         If RegRoot = "User" Or RegRoot = "User1" Then
             Try
                 Dim key As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey(Onoma)
-                For Each Registry As String In key.GetValueNames()
+                For Each entryName As String In key.GetValueNames()
                     Try
 
-                        Dim str1 As String = Tropopoiisi(My.Computer.Registry.GetValue(RegKey, Registry, ""))
-                        str1 = FullOnoma(str1)
+                        Dim fullPath As String = Tropopoiisi(My.Computer.Registry.GetValue(RegKey, entryName, ""))
+                        fullPath = FullOnoma(fullPath)
                         ' The folder is read before the row is added, so a command that cannot be
                         ' resolved adds no row.
-                        Dim folder As String = My.Computer.FileSystem.GetFileInfo(str1).Directory.FullName
+                        Dim folder As String = My.Computer.FileSystem.GetFileInfo(fullPath).Directory.FullName
                         ' The row name is the registry value name, which Enable_, Disable_ and
                         ' Delete_ use as the value to write or delete.
-                        Dim lvi As ListViewItem = Listview1.Items.Add(Registry, ExIcon(str1))
+                        Dim lvi As ListViewItem = Listview1.Items.Add(entryName, ExIcon(fullPath))
                         lvi.SubItems.Add(folder)
-                        lvi.SubItems.Add(str1)
+                        lvi.SubItems.Add(fullPath)
                         lvi.SubItems.Add(RegRoot)
                         ' The unmodified command line, copied back verbatim when the entry moves
                         ' between the live key and its "-" key.
-                        lvi.SubItems.Add(My.Computer.Registry.GetValue(RegKey, Registry, ""))
+                        lvi.SubItems.Add(My.Computer.Registry.GetValue(RegKey, entryName, ""))
                         If Enabled = "Enabled" Then
                             lvi.Checked = True
                         Else
@@ -269,17 +264,17 @@ Public Class Main
         Else
             Try
                 Dim key As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.OpenSubKey(Onoma)
-                For Each Registry As String In key.GetValueNames()
+                For Each entryName As String In key.GetValueNames()
 
                     Try
-                        Dim str1 As String = Tropopoiisi(My.Computer.Registry.GetValue(RegKey, Registry, ""))
-                        str1 = FullOnoma(str1)
-                        Dim folder As String = My.Computer.FileSystem.GetFileInfo(str1).Directory.FullName
-                        Dim lvi As ListViewItem = Listview1.Items.Add(Registry, ExIcon(str1))
+                        Dim fullPath As String = Tropopoiisi(My.Computer.Registry.GetValue(RegKey, entryName, ""))
+                        fullPath = FullOnoma(fullPath)
+                        Dim folder As String = My.Computer.FileSystem.GetFileInfo(fullPath).Directory.FullName
+                        Dim lvi As ListViewItem = Listview1.Items.Add(entryName, ExIcon(fullPath))
                         lvi.SubItems.Add(folder)
-                        lvi.SubItems.Add(str1)
+                        lvi.SubItems.Add(fullPath)
                         lvi.SubItems.Add(RegRoot)
-                        lvi.SubItems.Add(My.Computer.Registry.GetValue(RegKey, Registry, ""))
+                        lvi.SubItems.Add(My.Computer.Registry.GetValue(RegKey, entryName, ""))
                         If Enabled = "Enabled" Then
                             lvi.Checked = True
                         Else
@@ -323,8 +318,7 @@ Public Class Main
     ''' </summary>
     Private Sub OpenFileDialog1_FileOk() Handles OpenFileDialog1.FileOk
         ' Mono gives the path with "/", which the list takes for a switch; on Windows it has none.
-        Dim str1 As String = OpenFileDialog1.FileName.Replace("/", "\")
-        AddNew.KryptonTextBox1.Text = str1
+        AddNew.KryptonTextBox1.Text = OpenFileDialog1.FileName.Replace("/", "\")
 
         AddNew.Show()
     End Sub
@@ -452,13 +446,13 @@ Public Class Main
     End Sub
 
     Private Sub Form1_Load() Handles MyBase.Load
-        Dim isitrunning As Integer = 0
+        Dim instances As Integer = 0
         ' This process counts itself, so a second process with the same name closes this form.
         For Each p As Process In Process.GetProcesses
 
             If p.ProcessName = "MzStartUpManager" Then
-                If isitrunning + 1 > 1 Then Me.Close()
-                isitrunning = isitrunning + 1
+                If instances + 1 > 1 Then Me.Close()
+                instances = instances + 1
 
             End If
         Next p
@@ -467,8 +461,8 @@ Public Class Main
         sysdir = Environment.GetEnvironmentVariable("SystemDrive").Replace("/", "\") + "\"
         username = My.User.Name
         Try
-            Dim letknow As Integer = username.IndexOf("\")
-            username = username.Remove(0, letknow + 1)
+            Dim backslash As Integer = username.IndexOf("\")
+            username = username.Remove(0, backslash + 1)
         Catch
         End Try
         ' Action links stay off until a row is selected and allagi sets them.
@@ -575,11 +569,11 @@ Public Class Main
                 KryptonListBox1.Items.Add("     Product Description:     " + (myFileInfo.FileDescription))
             Catch
                 ' On failure the selected row is used below instead.
-                GoTo hello
+                GoTo selectedRow
             End Try
             Exit Sub
         End If
-hello:
+selectedRow:
         Try
 
 
