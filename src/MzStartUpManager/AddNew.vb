@@ -11,11 +11,11 @@ Public Class AddNew
     Private xmlDoc As New XmlDocument
     Private Sub Load_() Handles MyBase.Load
         'load language:
-        Translation(Main._Languuage_)
+        Translation(Main.Language)
         ' The entry name is the file name with its extension removed, e.g. "C:\Tools\app.exe"
         ' gives ".exe" and then "app".
-        Dim file_wo_extension As String = My.Computer.FileSystem.GetFileInfo(KryptonTextBox1.Text).Extension
-        If file_wo_extension = "" Then
+        Dim extension As String = My.Computer.FileSystem.GetFileInfo(KryptonTextBox1.Text).Extension
+        If extension = "" Then
             KryptonTextBox3.Text = My.Computer.FileSystem.GetFileInfo(KryptonTextBox1.Text).Name
         Else
             KryptonTextBox3.Text = IO.Path.GetFileNameWithoutExtension(My.Computer.FileSystem.GetFileInfo(KryptonTextBox1.Text).Name)
@@ -57,7 +57,7 @@ Public Class AddNew
             Exit Sub
         Else
             ' A missing file only warns; choosing OK still adds the entry.
-            If My.Computer.FileSystem.FileExists(KryptonTextBox1.Text.ToString) = False Then
+            If My.Computer.FileSystem.FileExists(KryptonTextBox1.Text) = False Then
                 If MessageBox.Show(Lang_(2), Main.Text, MessageBoxButtons.OKCancel, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Cancel Then
                     Exit Sub
                 End If

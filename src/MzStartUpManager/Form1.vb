@@ -21,7 +21,7 @@ Public Class Main
     ''' <summary>
     ''' Name of the file under Languages, beside the exe, that AddNew reads its texts from.
     ''' </summary>
-    Friend _Languuage_ As String = "English"
+    Friend Language As String = "English"
 
     ''' <summary>
     ''' The current user's and the All Users startup folders that RefreshEntries scans; AddNew
