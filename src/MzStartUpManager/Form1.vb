@@ -307,7 +307,7 @@ Public Class Main
 
         allagi(0)
     End Sub
-    Private Sub Panelara_SelectedIndexChanged() Handles Listview1.Click
+    Private Sub Listview1_Click() Handles Listview1.Click
 
         allagi(0)
 
@@ -559,8 +559,8 @@ Public Class Main
 
             Try
                 ImageList2.Images.Clear()
-                Icons.Extract(Imagelist2, Listview1.Items(itemimage).SubItems(2).Text)
-                PictureBox1.Image = Imagelist2.Images(0)
+                Icons.Extract(ImageList2, Listview1.Items(itemimage).SubItems(2).Text)
+                PictureBox1.Image = ImageList2.Images(0)
                 Dim myFileInfo As FileVersionInfo
                 myFileInfo = FileVersionInfo.GetVersionInfo(Listview1.Items(itemimage).SubItems(2).Text)
                 KryptonListBox1.Items.Add("     Product Name:              " + (myFileInfo.ProductName))
@@ -593,14 +593,14 @@ selectedRow:
         End Try
         Try
 
-            Imagelist2.Images.Clear()
-            Icons.Extract(Imagelist2, Listview1.SelectedItems(0).SubItems(2).Text)
-            PictureBox1.Image = Imagelist2.Images(0)
+            ImageList2.Images.Clear()
+            Icons.Extract(ImageList2, Listview1.SelectedItems(0).SubItems(2).Text)
+            PictureBox1.Image = ImageList2.Images(0)
 
         Catch
             ' Icon 2 of shell32.dll stands in when the file's icon cannot be read.
-            Icons.Extract_DLL(Imagelist2, 2, "Shell32.dll")
-            PictureBox1.Image = Imagelist2.Images(0)
+            Icons.Extract_DLL(ImageList2, 2, "Shell32.dll")
+            PictureBox1.Image = ImageList2.Images(0)
         End Try
 
     End Sub
