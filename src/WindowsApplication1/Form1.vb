@@ -6,12 +6,12 @@ Partial Public Class Form1
     Dim fileData As FileInfo
     Dim onoma As String
     Dim fold As String
-    Dim UsNae As String
+    Dim username As String
     Dim refr As Boolean = False
     Dim Idx As Integer = 0
     Dim tmp As Integer = 0
     Dim tmp2 As Integer = 0
-    Dim sorteg As Integer = 0
+    Dim sortColumn As Integer = 0
     Dim Icons As New ExtractIcons
 
     Private Declare Function ExtractIcon Lib "shell32.dll" Alias "ExtractIconA" (ByVal hInst As IntPtr, ByVal lpszExeFileName As String, ByVal nIconIndex As Integer) As IntPtr
@@ -142,19 +142,16 @@ Partial Public Class Form1
     ''' first when the file is in both. Returns an empty string if the name cannot be turned into a
     ''' FileInfo.
     ''' </summary>
-    Private Function FullOnoma(ByVal str3 As String) As String
+    Private Function FullOnoma(ByVal fileName As String) As String
         Try
-            Dim fInfo As FileInfo = My.Computer.FileSystem.GetFileInfo(str3)
             Dim inWindows, inSystem32 As Boolean
-            Dim fullName As String = fInfo.FullName
-            inWindows = False
-            inWindows = My.Computer.FileSystem.FileExists("c:\windows\" & str3)
-            inSystem32 = False
-            inSystem32 = My.Computer.FileSystem.FileExists("c:\windows\system32\" & str3)
+            Dim fullName As String = My.Computer.FileSystem.GetFileInfo(fileName).FullName
+            inWindows = My.Computer.FileSystem.FileExists("c:\windows\" & fileName)
+            inSystem32 = My.Computer.FileSystem.FileExists("c:\windows\system32\" & fileName)
             If inWindows Then
-                fullName = "c:\windows\" & str3
+                fullName = "c:\windows\" & fileName
             ElseIf inSystem32 Then
-                fullName = "c:\windows\system32\" & str3
+                fullName = "c:\windows\system32\" & fileName
             End If
             Return fullName
         Catch
@@ -166,11 +163,11 @@ Partial Public Class Form1
     ''' Returns the ImageList1 index of the file's icon. If extraction throws, icon 2 of shell32.dll
     ''' is used, so every row still gets an image.
     ''' </summary>
-    Private Function ExIcon(ByVal FullOnoma As String) As Integer
+    Private Function ExIcon(ByVal fullPath As String) As Integer
         Try
-            Return CInt(Icons.Extract(ImageList1, FullOnoma))
+            Return Icons.Extract(ImageList1, fullPath)
         Catch
-            Return CInt(Icons.Extract_DLL(ImageList1, 2, "shell32.dll"))
+            Return Icons.Extract_DLL(ImageList1, 2, "shell32.dll")
         End Try
     End Function
 
@@ -178,7 +175,7 @@ Partial Public Class Form1
     ''' Rebuilds both lists from scratch. ImageList1 is cleared along with them because each row
     ''' stores an index into it, and the indexes restart from the first icon added.
     ''' </summary>
-    Public Sub Refreshhh()
+    Public Sub RefreshEntries()
         ListView1.Items.Clear()
         ListView2.Items.Clear()
         ImageList1.Images.Clear()
@@ -201,8 +198,8 @@ Partial Public Class Form1
         Dim lmNames As Object = lmRun.GetValueNames()
         ' The part before the backslash is the domain or the computer name.
         compNameLength = My.User.Name.IndexOf("\")
-        UsNae = My.User.Name.Remove(0, compNameLength + 1)
-        userStartup = "C:\Documents and Settings\" & UsNae & "\Start Menu\Programs\Startup"
+        username = My.User.Name.Remove(0, compNameLength + 1)
+        userStartup = "C:\Documents and Settings\" & username & "\Start Menu\Programs\Startup"
         cuRunExists = False
         Try
             If cuRun IsNot Nothing Then
@@ -266,15 +263,15 @@ Partial Public Class Form1
         End If
         allUsersExists = My.Computer.FileSystem.DirectoryExists(allUsersStartup)
         If allUsersExists Then
-            For Each entryName In My.Computer.FileSystem.GetFiles("C:\Documents and Settings\All Users\Start Menu\Programs\Startup")
+            For Each entryName In My.Computer.FileSystem.GetFiles(allUsersStartup)
                 Try
                     auPath = entryName
                     auPath = Tropopoiisi(auPath)
                     auFull = FullOnoma(auPath)
                     tmp = ExIcon(auFull)
-                    ' The all-users Startup path is 63 characters long, so removing 64 also drops
-                    ' the backslash and leaves just the file name.
-                    item = ListView1.Items.Add(entryName.Remove(0, 64), tmp)
+                    ' The added one removes the backslash after the folder path, leaving the file
+                    ' name.
+                    item = ListView1.Items.Add(entryName.Remove(0, allUsersStartup.Length + 1), tmp)
                     item.SubItems.Add(entryName)
                     item.SubItems.Add("Enabled")
                     item.SubItems.Add("3")
@@ -286,7 +283,7 @@ Partial Public Class Form1
         End If
         userExists = My.Computer.FileSystem.DirectoryExists(userStartup)
         If userExists Then
-            For Each entryName In My.Computer.FileSystem.GetFiles("C:\Documents and Settings\" & UsNae & "\Start Menu\Programs\Startup")
+            For Each entryName In My.Computer.FileSystem.GetFiles(userStartup)
                 Try
                     usPath = entryName
                     usPath = Tropopoiisi(usPath)
@@ -408,7 +405,7 @@ Partial Public Class Form1
             Next
         End If
         ' Assigning a sorter sorts the list at once, here by the column last clicked.
-        sorter = New ListViewSorter(sorteg, ListViewSorter.EnumSortOrder.Ascending)
+        sorter = New ListViewSorter(sortColumn, ListViewSorter.EnumSortOrder.Ascending)
         ListView1.ListViewItemSorter = sorter
         ' Placeholder labels for the details pane until an item is selected.
         ListView2.Items.Add("               Product Name:")
@@ -426,7 +423,7 @@ Partial Public Class Form1
         ToolStripButton2.Enabled = False
         ToolStripButton4.Enabled = False
         ToolStripButton7.Enabled = False
-        Refreshhh()
+        RefreshEntries()
     End Sub
     ''' <summary>
     ''' Both key events update the selection, so arrow-key moves refresh the buttons and the details
@@ -438,20 +435,20 @@ Partial Public Class Form1
     Private Sub Down_(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListView1.KeyDown
         allagi()
     End Sub
-    Private Sub Panelara_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView1.Click
+    Private Sub ListView1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView1.Click
         allagi()
     End Sub
     Private Sub ListView1_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView1.ColumnClick
-        ' A column click always sorts ascending. The column is remembered so Refreshhh keeps that
-        ' order.
+        ' A column click always sorts ascending. The column is remembered so RefreshEntries keeps
+        ' that order.
         Dim ListViewSorter1 As New ListViewSorter(e.Column, ListViewSorter.EnumSortOrder.Ascending)
         Me.ListView1.ListViewItemSorter = ListViewSorter1
-        sorteg = e.Column
+        sortColumn = e.Column
     End Sub
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         Dim ListViewSorter1 As New ListViewSorter(0, ListViewSorter.EnumSortOrder.Ascending)
         Me.ListView1.ListViewItemSorter = ListViewSorter1
-        Refreshhh()
+        RefreshEntries()
     End Sub
     Private Sub ToolStripButton2_Click() Handles ToolStripButton2.Click
         Try
@@ -472,7 +469,7 @@ Partial Public Class Form1
                 My.Computer.FileSystem.DeleteFile("C:\Documents and Settings\All Users\Start Menu\Programs\Startup\" & ListView1.SelectedItems(0).Text)
             End If
             If ListView1.SelectedItems(0).SubItems(3).Text = 4 Then
-                My.Computer.FileSystem.DeleteFile("C:\Documents and Settings\" & UsNae & "\Start Menu\Programs\Startup\" & ListView1.SelectedItems(0).Text)
+                My.Computer.FileSystem.DeleteFile("C:\Documents and Settings\" & username & "\Start Menu\Programs\Startup\" & ListView1.SelectedItems(0).Text)
             End If
             If ListView1.SelectedItems(0).SubItems(3).Text = 5 Then
                 Using runkey As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run-", True)
@@ -499,14 +496,14 @@ Partial Public Class Form1
         End Try
         Dim ListViewSorter1 As New ListViewSorter(0, ListViewSorter.EnumSortOrder.Ascending)
         Me.ListView1.ListViewItemSorter = ListViewSorter1
-        Refreshhh()
+        RefreshEntries()
     End Sub
 
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
         OpenFileDialog1.Title = "Select file..."
         OpenFileDialog1.Multiselect = False
-        ' The dialog leaves the current directory as it was, where Refreshhh reads Entries1 and
-        ' Entries2.
+        ' The dialog leaves the current directory as it was, where RefreshEntries reads Entries1
+        ' and Entries2.
         OpenFileDialog1.RestoreDirectory = True
         OpenFileDialog1.FileName = "Gartalin StartUp Manager.exe"
         OpenFileDialog1.Filter = "All files (*.*)|*.*"
@@ -514,9 +511,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub OpenFileDialog1_FileOk(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles OpenFileDialog1.FileOk
-        Dim filenamee As String = OpenFileDialog1.FileName
         ' The chosen path is handed to AddNew through its KryptonTextBox1.
-        MzStartUpManager.AddNew.KryptonTextBox1.Text = filenamee
+        MzStartUpManager.AddNew.KryptonTextBox1.Text = OpenFileDialog1.FileName
         MzStartUpManager.AddNew.Show()
     End Sub
 
@@ -558,7 +554,7 @@ Partial Public Class Form1
                     My.Computer.FileSystem.MoveFile(My.Computer.FileSystem.CurrentDirectory & "\Entries1\" & ListView1.SelectedItems(0).Text, "C:\Documents and Settings\All Users\Start Menu\Programs\Startup\" & ListView1.SelectedItems(0).Text)
                 End If
                 If ListView1.SelectedItems(0).SubItems(3).Text = 8 Or ListView1.SelectedItems(0).SubItems(3).Text = 4 Then
-                    My.Computer.FileSystem.MoveFile(My.Computer.FileSystem.CurrentDirectory & "\Entries2\" & ListView1.SelectedItems(0).Text, "C:\Documents and Settings\" & UsNae & "\Start Menu\Programs\Startup\" & ListView1.SelectedItems(0).Text)
+                    My.Computer.FileSystem.MoveFile(My.Computer.FileSystem.CurrentDirectory & "\Entries2\" & ListView1.SelectedItems(0).Text, "C:\Documents and Settings\" & username & "\Start Menu\Programs\Startup\" & ListView1.SelectedItems(0).Text)
                 End If
             End If
         Catch
@@ -566,7 +562,7 @@ Partial Public Class Form1
         End Try
         Dim ListViewSorter1 As New ListViewSorter(0, ListViewSorter.EnumSortOrder.Ascending)
         Me.ListView1.ListViewItemSorter = ListViewSorter1
-        Refreshhh()
+        RefreshEntries()
     End Sub
     Private Sub ToolStripButton5_Click_1() Handles ToolStripButton5.Click
         Try
@@ -601,7 +597,7 @@ Partial Public Class Form1
         End Try
         Dim ListViewSorter1 As New ListViewSorter(0, ListViewSorter.EnumSortOrder.Ascending)
         Me.ListView1.ListViewItemSorter = ListViewSorter1
-        Refreshhh()
+        RefreshEntries()
     End Sub
 
     Private Sub ToolStripButton7_Click() Handles ToolStripButton7.Click
@@ -659,9 +655,9 @@ Partial Public Class Form1
         ListView2.Items.Clear()
 
         Try
-            Dim m_Onoma As String = FullOnoma(best)
+            Dim fullName As String = FullOnoma(best)
             ' GetVersionInfo throws for a missing file, and the catch then shows the empty labels.
-            Dim myFVI As FileVersionInfo = FileVersionInfo.GetVersionInfo(m_Onoma)
+            Dim myFVI As FileVersionInfo = FileVersionInfo.GetVersionInfo(fullName)
             ListView2.Items.Add("               Product Name:              " & myFVI.ProductName)
             ListView2.Items.Add("               Product Company:       " & myFVI.CompanyName)
             ListView2.Items.Add("               Product Version:            " & myFVI.FileVersion)
@@ -677,14 +673,13 @@ Partial Public Class Form1
             ListView2.Items.Add("               Product Description:")
         End Try
         Try
-            Dim m_Onoma As String = FullOnoma(best)
+            Dim fullName As String = FullOnoma(best)
             ' The list is cleared first so it only ever holds the one icon shown.
             Me.ImageList2.Images.Clear()
-            tmp2 = Icons.Extract(ImageList2, m_Onoma)
+            tmp2 = Icons.Extract(ImageList2, fullName)
             PictureBox1.Image = Me.ImageList2.Images.Item(tmp2)
             tmp2 = 0
         Catch
-            Dim m_Onoma As String = FullOnoma(best)
             ImageList2.Images.Clear()
             tmp2 = Icons.Extract_DLL(ImageList2, 2, "shell32.dll")
             PictureBox1.Image = ImageList2.Images.Item(tmp2)
@@ -694,7 +689,7 @@ Partial Public Class Form1
     Private Sub ToolStripMenuItem1_Refresh() Handles ToolStripMenuItem1.Click
         Dim ListViewSorter1 As New ListViewSorter(0, ListViewSorter.EnumSortOrder.Ascending)
         Me.ListView1.ListViewItemSorter = ListViewSorter1
-        Refreshhh()
+        RefreshEntries()
     End Sub
 
     Private Sub ToolStripMenuItem4_Delete() Handles ToolStripMenuItem4.Click
