@@ -1,7 +1,7 @@
 Imports System.Xml
 
 ''' <summary>
-''' Jobs 10 to 14: AddNew, reached as the user reaches it, through the main window's "Add new entry"
+''' AddNew, reached as the user reaches it, through the main window's "Add new entry"
 ''' link and its file dialog.
 ''' </summary>
 Module AddNewTests

@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' Jobs 1 to 8: the main window from the program's start.
+''' The main window from the program's start: the list and each action on a row.
 ''' </summary>
 Module MainWindowTests
     ''' <summary>
