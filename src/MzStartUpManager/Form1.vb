@@ -42,7 +42,7 @@ Public Class Main
     ''' False while RefreshEntries rebuilds the list, so setting Checked on new rows does not reach
     ''' Enable_ or Disable_ through the ItemChecked handlers.
     ''' </summary>
-    Dim Change1 As Boolean = False
+    Dim listReady As Boolean = False
     Dim Icons As New ExtractIcons
     Private Declare Function ExtractIcon Lib "shell32.dll" Alias "ExtractIconA" _
         (ByVal hInst As IntPtr, _
@@ -483,7 +483,7 @@ Public Class Main
     ''' </summary>
     Private Sub RefreshEntries()
 
-        Change1 = False
+        listReady = False
         Me.Listview1.Items.Clear()
         KryptonListBox1.Items.Clear()
         ImageList1.Images.Clear()
@@ -512,14 +512,14 @@ Public Class Main
         KryptonListBox1.Items.Add("     Product Company:")
         KryptonListBox1.Items.Add("     Product Version:")
         KryptonListBox1.Items.Add("     Product Description:")
-        Change1 = True
+        listReady = True
     End Sub
     ''' <summary>
-    ''' Shows the selected row's state, version details and icon. itemimage is compared with
+    ''' Shows the selected row's state, version details and icon. rowIndex is compared with
     ''' Nothing, which for an Integer is 0, so the first block runs only for a nonzero index. With
     ''' no selection SelectedItems(0) throws and the links keep their previous state.
     ''' </summary>
-    Private Sub allagi(ByVal itemimage As Integer)
+    Private Sub allagi(ByVal rowIndex As Integer)
 
         Try
             If Me.Listview1.SelectedItems(0).Text <> "" Then
@@ -555,14 +555,14 @@ Public Class Main
         Catch
         End Try
         KryptonListBox1.Items.Clear()
-        If itemimage <> Nothing Then
+        If rowIndex <> Nothing Then
 
             Try
                 ImageList2.Images.Clear()
-                Icons.Extract(ImageList2, Listview1.Items(itemimage).SubItems(2).Text)
+                Icons.Extract(ImageList2, Listview1.Items(rowIndex).SubItems(2).Text)
                 PictureBox1.Image = ImageList2.Images(0)
                 Dim myFileInfo As FileVersionInfo
-                myFileInfo = FileVersionInfo.GetVersionInfo(Listview1.Items(itemimage).SubItems(2).Text)
+                myFileInfo = FileVersionInfo.GetVersionInfo(Listview1.Items(rowIndex).SubItems(2).Text)
                 KryptonListBox1.Items.Add("     Product Name:              " + (myFileInfo.ProductName))
                 KryptonListBox1.Items.Add("     Product Company:       " + (myFileInfo.CompanyName))
                 KryptonListBox1.Items.Add("     Product Version:            " + (myFileInfo.FileVersion))
@@ -787,11 +787,11 @@ selectedRow:
         KryptonLinkLabel7.Enabled = False
     End Sub
     ''' <summary>
-    ''' Two handlers share ItemChecked, each acting on one new state; Change1 keeps them idle while
-    ''' RefreshEntries sets Checked on new rows.
+    ''' Two handlers share ItemChecked, each acting on one new state; listReady keeps them idle
+    ''' while RefreshEntries sets Checked on new rows.
     ''' </summary>
     Private Sub ListView1_SelectedChecked(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckedEventArgs) Handles ListView1.ItemChecked
-        If Change1 = True Then
+        If listReady = True Then
             If e.Item.Checked Then
                 Try
                     Enable_(e.Item.Index)
@@ -804,7 +804,7 @@ selectedRow:
     End Sub
 
     Private Sub ListView1_SelectedCheckedFalse(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckedEventArgs) Handles ListView1.ItemChecked
-        If Change1 = True Then
+        If listReady = True Then
             If Not e.Item.Checked Then
                 Try
                     Disable_(e.Item.Index)
