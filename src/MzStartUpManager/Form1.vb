@@ -61,9 +61,9 @@ Public Class Main
             If check = True Then
                 ' The second quote closes the quoted path; everything after it, arguments included,
                 ' is dropped.
-                Dim lastQuote As Integer = name.IndexOf("""", 1)
+                Dim closingQuote As Integer = name.IndexOf("""", 1)
 
-                name = name.Remove(lastQuote)
+                name = name.Remove(closingQuote)
                 name = name.Trim(Chr(34))
 
             End If

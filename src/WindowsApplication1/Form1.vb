@@ -75,14 +75,14 @@ Partial Public Class Form1
         Dim check As Boolean
         Dim result As String = onomaarxeiou
         check = result.StartsWith("""")
-        Dim lastQuote, slashPos, dotPos, dashPos As Integer
+        Dim closingQuote, slashPos, dotPos, dashPos As Integer
         Dim sysDir As String
         Try
             ' Only a command that starts with a quote is cut at its closing quote, e.g.
             ' "C:\App\a.exe" /min becomes C:\App\a.exe once the leading quote is trimmed.
             If check Then
-                lastQuote = result.IndexOf("""", 1)
-                result = result.Remove(lastQuote)
+                closingQuote = result.IndexOf("""", 1)
+                result = result.Remove(closingQuote)
                 result = result.Trim(Chr(34))
             End If
         Catch
