@@ -490,8 +490,8 @@ Public Class Main
         PictureBox1.Image = Nothing
 
 
-        GetEntriesDir(sysdir + "Documents and Settings\All Users\Start Menu\Programs\Startup", "Enabled")
-        GetEntriesDir(sysdir + "Documents and Settings\" + username + "\Start Menu\Programs\Startup", "Enabled")
+        GetEntriesDir(start_common, "Enabled")
+        GetEntriesDir(start_user, "Enabled")
         GetEntriesDir(My.Computer.FileSystem.CurrentDirectory + "\Entries1", "Disabled")
         GetEntriesDir(My.Computer.FileSystem.CurrentDirectory + "\Entries2", "Disabled")
 
